@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Label1 As Label
+    Friend WithEvents phrase As Label
+    Friend WithEvents template As Label
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents メニューToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 開くToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 開くToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents 名前をつけて保存ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 上書き保存ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 機能ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents その他ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents バージョン情報ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents ToolStripButton1 As ToolStripButton
+    Friend WithEvents ToolStripButton2 As ToolStripButton
+    Friend WithEvents ToolStripButton3 As ToolStripButton
+    Friend WithEvents ToolStripButton4 As ToolStripButton
+    Friend WithEvents ToolStripButton5 As ToolStripButton
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents 終了ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ToolStripButton6 As ToolStripButton
+    Friend WithEvents ToolStripButton7 As ToolStripButton
+    Friend WithEvents テキストを右端で折り返すToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 入力チェックを行うToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TextBox2 As TextBox
+    Friend WithEvents ToolStripLabel1 As ToolStripLabel
+    Friend WithEvents ToolStripComboBox1 As ToolStripComboBox
+    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents ToolStripButton8 As ToolStripButton
+    Friend WithEvents ToolStripButton10 As ToolStripButton
+    Friend WithEvents ToolStripButton9 As ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents ToolStripLabel2 As ToolStripLabel
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents ToolStripLabel3 As ToolStripLabel
+    Friend WithEvents shitasen As PictureBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents tatesen As PictureBox
+    Friend WithEvents その他OToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 他のツールを見るToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ゲームで遊ぶToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripButton11 As ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents colorwin As Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tenpuresuu As System.Windows.Forms.Label
+    Friend WithEvents ToolStripButton12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents phraseTab As System.Windows.Forms.Label
+    Friend WithEvents クリップボード経由で挿入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbKeiyudeInsert As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton13 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton14 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripTextBox1 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripButton15 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton16 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents サブウィンドウを全面表示ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton17 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripTextBox2 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripButton18 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton19 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents 挿入後メインフォームにフォーカスを移すToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton20 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton21 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents 現在日時を挿入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton22 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButton23 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton24 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripComboBox2 As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripButton25 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ScTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripLabel5 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 昇順でTLを取得するToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 取得したTLの内新規のもののみ表示ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バックアップToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 前回終了時点のテキストを開くToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ドラッグアンドドロップ前の内容を開くToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents サブウィンドウWToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents フレーズ挿入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents テンプレート挿入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents テンプレフレーズの内容を更新ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton26 As System.Windows.Forms.ToolStripButton
+End Class

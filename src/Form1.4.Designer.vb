@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton27 As ToolStripButton
+    Friend WithEvents 改行を全て解除するToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents バイト毎に改行ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents バイト毎に改行ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripButton28 As ToolStripButton
+    Friend WithEvents ToolStripButton29 As ToolStripButton
+    Friend WithEvents ToolStripButton30 As ToolStripButton
+    Friend WithEvents TextBox3 As TextBox
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents RSSを追加削除するToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 昇順でRSSを取得するToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents URLを表示しないToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents フレーズテンプレートを全消去ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripButton31 As ToolStripButton
+    Friend WithEvents 進むToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripButton32 As ToolStripButton
+    Friend WithEvents ToolStripButton33 As ToolStripButton
+    Friend WithEvents フレーズをクイック挿入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Twitterの連携を解除するToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox3 As ToolStripTextBox
+    Friend WithEvents テンプレートを再挿入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As ToolStripSeparator
+    Friend WithEvents マニュアルを見る作者サイトへToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ショートカットキー一覧SToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F1メインウィンドウにフォーカスを移すToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F2フレーズ挿入ウィンドウを開くToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F3テンプレート挿入ウィンドウを開くToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F5サブウィンドウ上セルでテンプレートフレーズを更新ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F7F8前後のまでジャンプToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F9新規作成メインウィンドウ上サブウィンドウを閉じるサブウィンドウ上ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F10テキスト一括コピーToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F11カーソルを最初に移動ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents F12カーソルが一番上になるようテキストボックスをスクロールToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ESCクリアToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CTRLCTRL次の行の一番後ろへカーソルを移動ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CTRLENTERクイック挿入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CTRLALTENTER最後に挿入したテンプレートフレーズを挿入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CTRLSPACE現在日時を挿入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CTRLF検索ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CTRLT置換ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CTRLR論文王モード起動ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CTRLB画面の色変更ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator18 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator19 As ToolStripSeparator
+    Friend WithEvents StatusStrip1 As StatusStrip
+End Class

@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents 指定したバイト毎に改行ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents 詫太郎2をもう一個開くToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents どこかに保存ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents どこかに保存した内容を見るToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CTRLIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CTRLOでどこかに保存した内容を見るToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 非表示エリアToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents テキスト縮小ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents テキスト拡大ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 指定した文字列のあとで改行ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 戻るToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents メインウィンドウを前面表示ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CTRLKToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CTRLLToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 行先頭に文字を追加ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 行先頭からバイト削除ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents バックアップをクリアするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents 引き出しをクリアするToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 機能2YToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 大文字に変換ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 小文字に変換ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ビジネスモードToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents バックアップを保存するToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CTRLE指定位置に文字を追加ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel7 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents F12カーソルを最後に移動ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel8 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripButton34 As ToolStripButton
+    Friend WithEvents SplitContainer1 As SplitContainer
+    Friend WithEvents DataGridView1 As DataGridView
+    Friend WithEvents SplitContainer2 As SplitContainer
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents 半角英数字全角英数字ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 全角英数字半角英数字ToolStripMenuItem As ToolStripMenuItem
+End Class

@@ -8,7 +8,7 @@ Partial Public Class Form1
     Inherits Form
 
     Dim closecheck As String = ""
-    Dim configdata As New ArrayList
+    Public configdata As New ArrayList
     Dim texthairetsu As Integer() = {8, 9, 10, 11, 12, 14, 16, 18, 20, 22, 24, 26, 28, 36, 48, 72}
     Dim timelineKensuu As Integer() = {1, 5, 10, 30, 50, 100}
 
@@ -22,10 +22,10 @@ Partial Public Class Form1
     Dim fileOpenHistory As New ArrayList  '/直近に開いたファイル名を保存しておくところ
     Dim RSSTest As String = ""
     Dim rssNews As New ArrayList    '/RSSニュースのURLを保存しておくところ”data\rss.txt”から読みだします
-    Dim selectedCellNoPH As Integer = 0     '/PHの選択された行
-    Dim selectedCellNoTP As Integer = 0     '/TPの選択された行
+    Public selectedCellNoPH As Integer = 0     '/PHの選択された行
+    Public selectedCellNoTP As Integer = 0     '/TPの選択された行
     Dim iniFilePath As String = My.Application.Info.DirectoryPath & "\data\config1.ini"  '/初期化ファイル「config1.ini」のフルパスを示す変数iniFilePathを設定、初期化ファイルのフルパスを代入
-    Dim modeFLG As New Integer
+    Public modeFLG As New Integer
     Dim SHIKAKU As String = "■"        '/SHIKAKU.txtの中身が入る(しかくいやつ)
     Dim shikakuKensakuFLG As Integer = 0
     Dim saishomoji As String = ""

@@ -519,9 +519,9 @@ oie:
 
             If fileOpenHistory(i) <> "" Then
                 Try
-                    ' The file name is the text after the last backslash, so "C:\a\b.txt" shows as
-                    ' "b.txt". A value without a backslash is shown whole.
-                    consoSplit = fileOpenHistory(i).ToString.Remove(0, fileOpenHistory(i).LastIndexOf("\"c) + 1)
+                    ' The file name is the text after the last folder separator, so "C:\a\b.txt" shows
+                    ' as "b.txt". A value without a separator is shown whole.
+                    consoSplit = fileOpenHistory(i).ToString.Remove(0, fileOpenHistory(i).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                 Catch ex As Exception
                     consoSplit = ""
                 End Try

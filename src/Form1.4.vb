@@ -224,11 +224,11 @@ Partial Public Class Form1
             ichibansaigo = TextBox1.Text
             henkoCheck = TextBox1.Text
             closecheck = TextBox1.Text
-            ' Keeps the folder with its trailing backslash for the next save dialog, so
-            ' "C:\docs\a.txt" gives "C:\docs\". A name with no backslash makes LastIndexOf return
+            ' Keeps the folder with its trailing separator for the next save dialog, so
+            ' "C:\docs\a.txt" gives "C:\docs\". A name with no separator makes LastIndexOf return
             ' -1 and yields an empty string, so the next dialog opens in the application folder
             ' instead.
-            configdata(37) = sfds.FileName.Substring(0, sfds.FileName.LastIndexOf("\") + 1)
+            configdata(37) = sfds.FileName.Substring(0, sfds.FileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
             rirekiKoushin(sfds.FileName)
 
         Else

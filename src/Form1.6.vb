@@ -558,7 +558,7 @@ Partial Public Class Form1
     End Sub
 
     Private Function wabiMouikkoOpen()
-        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & "\" & "Syvebex.exe")
+        System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & IO.Path.DirectorySeparatorChar & "Syvebex.exe")
     End Function
 
     Private Sub どこかに保存ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles どこかに保存ToolStripMenuItem.Click

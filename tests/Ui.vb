@@ -1,6 +1,7 @@
 Imports System.Reflection
 Imports System.Text
 Imports System.Threading
+Imports System.Diagnostics
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -44,7 +45,7 @@ Public Module Ui
     End Sub
 
     ''' <summary>Puts the shipped data back, closes every form and opens a new main window.</summary>
-    Public Sub Fresh(Optional ByVal config As String = "")
+    Public Sub Fresh(Optional ByVal config As String = "", Optional ByVal setup As Action = Nothing)
         Run(Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                     f.Dispose()
@@ -54,12 +55,60 @@ Public Module Ui
                 For Each name As String In Directory.GetFiles(Dir & "/data", "*.txt").Concat(Directory.GetFiles(Dir & "/text", "*.txt"))
                     File.WriteAllText(name, "")
                 Next
+                If setup IsNot Nothing Then setup()
                 Messages.Clear()
                 Answer = DialogResult.OK
                 dialogs.Clear()
                 Main.Show()
             End Sub)
     End Sub
+
+    ''' <summary>The next file dialog that opens chooses this path.</summary>
+    Public Sub OnFileDialog(ByVal path As String)
+        OnDialog("DialogForm", Sub(f)
+                                   f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                               End Sub)
+    End Sub
+
+    ''' <summary>Raises an event of the control as the control itself does, through its OnX method.</summary>
+    Public Sub Raise(ByVal target As Control, ByVal onMethod As String, ByVal args As EventArgs)
+        Dim m As MethodInfo = target.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic).First(Function(x) x.Name = onMethod AndAlso x.GetParameters().Length = 1)
+        m.Invoke(target, {args})
+    End Sub
+
+    ''' <summary>A key pressed in the control.</summary>
+    Public Sub Key(ByVal target As Control, ByVal keyData As Keys)
+        Raise(target, "OnKeyDown", New KeyEventArgs(keyData))
+    End Sub
+
+    ''' <summary>Shows the main window with the focus in the editor, as a user clicking in it.</summary>
+    Public Sub FocusEditor()
+        Dim until As Date = Now.AddSeconds(5)
+        Process.Start("xdotool", "windowfocus " & Main.Handle.ToString()).WaitForExit()
+        Do Until Main.TextBox1.Focused OrElse Now > until
+            Main.Activate()
+            Main.TextBox1.Focus()
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>Lets the program's timers run until the condition holds, five seconds at most.</summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(5)
+        Do Until condition() OrElse Now > until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>A new empty folder for the test's own files.</summary>
+    Public Function TempFolder() As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "syvebex-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
 
     Private Sub Start()
         Environment.CurrentDirectory = Dir
@@ -87,9 +136,10 @@ Public Module Ui
                     Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
                     f.DialogResult = Answer
                 End If
-            ElseIf dialogs.ContainsKey(f.Name) AndAlso f.Visible Then
-                Dim action As Action(Of Form) = dialogs(f.Name)
-                dialogs.Remove(f.Name)
+            ElseIf dialogs.ContainsKey(If(f.Name = "", f.GetType().Name, f.Name)) AndAlso f.Visible Then
+                Dim key As String = If(f.Name = "", f.GetType().Name, f.Name)
+                Dim action As Action(Of Form) = dialogs(key)
+                dialogs.Remove(key)
                 ' Run after this tick, so that the next ticks answer the message boxes it shows.
                 marshal.BeginInvoke(action, f)
             End If

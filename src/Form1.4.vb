@@ -374,6 +374,7 @@ Partial Public Class Form1
 
             ''  ↓　キャレットの位置を常に表示
             GetCaretLocation()
+            SetColNo()
             SetLineNo()
 
 

@@ -21,7 +21,7 @@ Public Class FileTests
                    Main.ToolStripButton8.PerformClick()
                    Assert.Equal("def", Main.TextBox1.Text)
                    Dim asked As Integer = Ui.Messages.Count
-                   Ui.Key(Main.TextBox1, Keys.Control Or Keys.N)
+                   Main.開くToolStripMenuItem.PerformClick()
                    Assert.Equal("", Main.TextBox1.Text)
                    Assert.Equal(asked, Ui.Messages.Count)
                End Sub)

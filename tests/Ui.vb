@@ -19,9 +19,12 @@ Public Module Ui
     Private ReadOnly dialogs As New Dictionary(Of String, Action(Of Form))
     Private marshal As Control
 
+    ''' <summary>The main window: the default instance of the UI thread.</summary>
     Public ReadOnly Property Main As Syvebex.Form1
         Get
-            Return Syvebex.My.MyProject.Forms.Form1
+            Dim window As Syvebex.Form1 = Nothing
+            Run(Sub() window = Syvebex.My.MyProject.Forms.Form1)
+            Return window
         End Get
     End Property
 
@@ -51,6 +54,9 @@ Public Module Ui
                     f.Dispose()
                 Next
                 Syvebex.My.MyProject.Forms.Form1 = Nothing
+                ' Mono keeps the shortcut items of closed windows in a process-wide list, where
+                ' they would take the next window's shortcut keys; one program run has one window.
+                CType(GetType(ToolStripManager).GetField("menu_items", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), IList).Clear()
                 File.WriteAllText(Dir & "/data/config1.ini", "[MAIN]" & vbCrLf & config, Sjis)
                 For Each name As String In Directory.GetFiles(Dir & "/data", "*.txt").Concat(Directory.GetFiles(Dir & "/text", "*.txt"))
                     File.WriteAllText(name, "")
@@ -77,9 +83,10 @@ Public Module Ui
         m.Invoke(target, {args})
     End Sub
 
-    ''' <summary>A key pressed in the control.</summary>
+    ''' <summary>A key pressed in the control: menu shortcuts first, then the control's KeyDown.</summary>
     Public Sub Key(ByVal target As Control, ByVal keyData As Keys)
-        Raise(target, "OnKeyDown", New KeyEventArgs(keyData))
+        Dim shortcut As MethodInfo = GetType(Control).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If Not CBool(shortcut.Invoke(target, {Message.Create(target.Handle, &H100, IntPtr.Zero, IntPtr.Zero), keyData})) Then Raise(target, "OnKeyDown", New KeyEventArgs(keyData))
     End Sub
 
     ''' <summary>Shows the main window with the focus in the editor, as a user clicking in it.</summary>

@@ -394,6 +394,7 @@ Partial Public Class Form1
         End If
         Form7.Owner = Me
         Form7.Show()
+        Form7.txtTaisho.Text = saishomoji
         Form7.txtTaisho.Select()
     End Sub
 

@@ -406,7 +406,7 @@ Partial Public Class Form1
 
             ' This clears tp1 up to the count in configdata(8). Nothing is cleared when that count
             ' is below 1.
-            For t = 1 To configdata(8)
+            For t = 1 To CInt(configdata(8))
                 Call txtNiHozon("text\tp" & t.ToString, "")
             Next
 

@@ -208,7 +208,7 @@ Public Class Form2
                         Clipboard.Clear()
                     End If
 
-                    If Form1.挿入後メインフォームにフォーカスを移すToolStripMenuItem.Text = "■挿入後メインフォームにフォーカスを移す" Then
+                    If Form1.挿入後メインフォームにフォーカスを移すToolStripMenuItem.Checked Then
                         Form1.TextBox1.Focus() 'メイン・テキスト入力エリアにフォーカスを移す
                     End If
 
@@ -233,7 +233,7 @@ Public Class Form2
                     'カーソル位置をテンプレ挿入後の末尾に移動させる
                     Form1.TextBox1.SelectionStart = Len(phrase_string)
 
-                    If Form1.挿入後メインフォームにフォーカスを移すToolStripMenuItem.Text = "■挿入後メインフォームにフォーカスを移す" Then
+                    If Form1.挿入後メインフォームにフォーカスを移すToolStripMenuItem.Checked Then
                         Form1.TextBox1.Focus() 'メイン・テキスト入力エリアにフォーカスを移す
                     End If
                     Form1.TextBox1.ScrollToCaret() 'カーソル位置に移動
@@ -416,7 +416,7 @@ Public Class Form2
             ' opened.
             If Form1.template.Text = "0" Then
 
-                If Form1.サブウィンドウを全面表示ToolStripMenuItem.Text = "■サブウィンドウを前面表示" Then
+                If Form1.サブウィンドウを全面表示ToolStripMenuItem.Checked Then
                     Form3.Owner = [Form1] '重ね合わせ
                 Else
                     Form3.Owner = Nothing    '重ね合わせ解除

@@ -631,16 +631,16 @@ Public Class Form3
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim newWin As New Form6
-        ' While the main window is pinned on top (menu text starting with ■), the pin is released
+        ' While the main window is pinned on top (its menu item checked), the pin is released
         ' for the modal dialog and restored after it.
-        If Form1.メインウィンドウを前面表示ToolStripMenuItem.Text = "■メインウィンドウを前面表示" Then
+        If Form1.メインウィンドウを前面表示ToolStripMenuItem.Checked Then
             Form1.TopMost = False
             Form6.TopMost = True
         End If
         newWin.ShowDialog()
         newWin.Dispose()
 
-        If Form1.メインウィンドウを前面表示ToolStripMenuItem.Text = "■メインウィンドウを前面表示" Then
+        If Form1.メインウィンドウを前面表示ToolStripMenuItem.Checked Then
             Form1.TopMost = True
         End If
         DataGridView1.Select()
@@ -886,7 +886,7 @@ Public Class Form3
         ' then an empty tp5 is written. A failed move (for example a missing file) is ignored.
         For i As Integer = Form1.tenpuresuu.Text To DataGridView1.CurrentCell.RowIndex + 1 Step -1
             Try
-                System.IO.File.Move("text\tp" & (i - 1).ToString & ".txt", "text\tp" & i.ToString & ".txt")
+                System.IO.File.Move(IO.Path.Combine("text", "tp" & (i - 1).ToString & ".txt"), IO.Path.Combine("text", "tp" & i.ToString & ".txt"))
 
             Catch ex As Exception
             End Try
@@ -907,7 +907,7 @@ Public Class Form3
         Form1.tenpuresuu.Text = Form1.tenpuresuu.Text - 1
 
         Try
-            System.IO.File.Delete("text\tp" & (DataGridView1.CurrentCell.RowIndex + 1).ToString & ".txt")
+            System.IO.File.Delete(IO.Path.Combine("text", "tp" & (DataGridView1.CurrentCell.RowIndex + 1).ToString & ".txt"))
 
         Catch ex As Exception
         End Try
@@ -917,7 +917,7 @@ Public Class Form3
         For i As Integer = (DataGridView1.CurrentCell.RowIndex) + 1 To Form1.tenpuresuu.Text
             '消した行目のファイルの次の行を前の行にリネーム
             Try
-                System.IO.File.Move("text\tp" & (i + 1).ToString & ".txt", "text\tp" & i.ToString & ".txt")
+                System.IO.File.Move(IO.Path.Combine("text", "tp" & (i + 1).ToString & ".txt"), IO.Path.Combine("text", "tp" & i.ToString & ".txt"))
             Catch ex As Exception
             End Try
 

@@ -27,8 +27,9 @@ Public Class Form6
     Private Sub henkou()
         Form1.tenpuresuu.Text = NumericUpDown1.Value.ToString
         For i As Integer = 1 To NumericUpDown1.Value
-            If Not File.Exists("text\tp" & i.ToString & ".txt") Then
-                Dim mkfl As New StreamWriter("text\tp" & i.ToString & ".txt", False, System.Text.Encoding.GetEncoding("shift_jis"))
+            Dim tp As String = Path.Combine("text", "tp" & i.ToString & ".txt")
+            If Not File.Exists(tp) Then
+                Dim mkfl As New StreamWriter(tp, False, System.Text.Encoding.GetEncoding("shift_jis"))
                 mkfl.Write("")
                 mkfl.Close()
             End If

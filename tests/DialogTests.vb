@@ -72,7 +72,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub Form6ChangesTheTemplateCount()
-        Ui.Fresh()
+        Ui.Fresh(, Sub() File.WriteAllText(Dir & "/text/tp1.txt", "【残す】", Sjis))
         Ui.Run(Sub()
                    Main.ToolStripButton2.PerformClick()
                    Ui.OnDialog("Form6", Sub(f)
@@ -84,6 +84,7 @@ Public Class DialogTests
                    Assert.Equal(42, Syvebex.My.MyProject.Forms.Form3.DataGridView1.Rows.Count)
                End Sub)
         Assert.True(File.Exists(Dir & "/text/tp42.txt"))
+        Assert.Equal("【残す】", File.ReadAllText(Dir & "/text/tp1.txt", Sjis))
     End Sub
 
 End Class

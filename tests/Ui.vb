@@ -61,6 +61,9 @@ Public Module Ui
                 For Each name As String In Directory.GetFiles(Dir & "/data", "*.txt").Concat(Directory.GetFiles(Dir & "/text", "*.txt"))
                     File.WriteAllText(name, "")
                 Next
+                For n As Integer = 41 To 50
+                    File.Delete(Dir & "/text/tp" & n & ".txt")
+                Next
                 If setup IsNot Nothing Then setup()
                 Messages.Clear()
                 Answer = DialogResult.OK
@@ -127,7 +130,10 @@ Public Module Ui
                                 AddHandler watcher.Tick, AddressOf Watch
                                 watcher.Start()
                                 ready.Set()
-                                Application.Run()
+                                ' Application.Exit, as the 2 and 3 modes call it, ends one loop.
+                                Do
+                                    Application.Run()
+                                Loop
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True

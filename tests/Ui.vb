@@ -141,6 +141,11 @@ Public Module Ui
         ready.WaitOne()
     End Sub
 
+    ' File dialogs have no name, so they are known by their type.
+    Private Function DialogKey(ByVal f As Form) As String
+        Return If(f.Name = "", f.GetType().Name, f.Name)
+    End Function
+
     Private Sub Watch(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType().Name = "MessageBoxForm" Then
@@ -149,8 +154,8 @@ Public Module Ui
                     Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
                     f.DialogResult = Answer
                 End If
-            ElseIf dialogs.ContainsKey(If(f.Name = "", f.GetType().Name, f.Name)) AndAlso f.Visible Then
-                Dim key As String = If(f.Name = "", f.GetType().Name, f.Name)
+            ElseIf dialogs.ContainsKey(DialogKey(f)) AndAlso f.Visible Then
+                Dim key As String = DialogKey(f)
                 Dim action As Action(Of Form) = dialogs(key)
                 dialogs.Remove(key)
                 ' Run after this tick, so that the next ticks answer the message boxes it shows.

@@ -122,6 +122,9 @@ Public Module Ui
 
     Private Sub Start()
         Environment.CurrentDirectory = Dir
+        ' Mono's file dialog reopens the folder it remembers here and hangs when that folder is gone,
+        ' as a test folder of an earlier run is.
+        File.Delete(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "/.mono/mwf_config")
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
                                 marshal = New Control()

@@ -556,6 +556,7 @@ Partial Public Class Form1
             If ToolStripButton18.Text = "論文王モードをオフにします(CTRL+R)" Then
                 ToolStripButton18.Text = "論文王モードをオンにします(CTRL+R)"
                 Clipboard.SetText(TextBox1.Text)
+                viewer.CheckNow()
                 ToolStripButton18.Text = "論文王モードをオフにします(CTRL+R)"
             Else
                 Clipboard.SetText(TextBox1.Text)

@@ -566,6 +566,7 @@ Partial Public Class Form1
         TextBox1.SelectionStart = 0
         TextBox1.SelectionLength = 0
         ichibansaisho = TextBox1.Text
+        hoszonText = TextBox1.Text
         henkoCheck = TextBox1.Text
         'ファイルを閉じる
         sr3.Close()
@@ -671,6 +672,7 @@ Partial Public Class Form1
             TextBox1.Text = sr.ReadToEnd()
             'ファイルを閉じる
             sr.Close()
+            hoszonText = TextBox1.Text
             henkoCheck = TextBox1.Text
         Catch ex As Exception
             MessageBox.Show("ファイルを開けませんでした。" &

@@ -29,6 +29,14 @@ Public Class MyClipboardViewer
     End Sub
 
     Private Sub watchTimer_Tick(sender As Object, e As EventArgs) Handles watchTimer.Tick
+        CheckNow()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the clipboard at once. Windows tells a viewer of the program's own copy before
+    ''' Clipboard.SetText returns, and CopyRuZoh relies on that.
+    ''' </summary>
+    Public Sub CheckNow()
         Dim nowText As String = ClipboardText()
         If nowText <> lastText Then
             lastText = nowText

@@ -2,6 +2,7 @@
 ' WritePrivateProfileStringA, USER32 SendMessage and GetCaretPos), which this machine does not
 ' have. libsyvebexwin.so exports those entry points and hands each call to this class.
 Imports System.IO
+Imports System.Reflection
 Imports System.Text
 Imports System.Windows.Forms
 
@@ -113,6 +114,16 @@ Namespace SyvebexStubs
             Return start
         End Function
 
+        ' Mono's text box keeps how far it is scrolled in its document's ViewPortX and ViewPortY.
+        ' Its GetCharIndexFromPosition takes document coordinates, and its GetPositionFromCharIndex
+        ' adds that offset where Windows subtracts it.
+        Private Shared Function ScrollOffset(ByVal box As TextBoxBase) As Drawing.Point
+            Const Members As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+            Dim document As Object = GetType(TextBoxBase).GetField("document", Members).GetValue(box)
+            Return New Drawing.Point(CInt(document.GetType().GetProperty("ViewPortX", Members).GetValue(document, Nothing)),
+                                     CInt(document.GetType().GetProperty("ViewPortY", Members).GetValue(document, Nothing)))
+        End Function
+
         ' The edit-control answers of the text box with this handle, as Windows gives them.
         Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
             Dim box As TextBoxBase = TryCast(Control.FromHandle(hWnd), TextBoxBase)
@@ -123,7 +134,7 @@ Namespace SyvebexStubs
                 Case EM_LINEINDEX
                     Return LineIndex(box.Text, If(wParam = -1, LineFromChar(box.Text, box.SelectionStart), wParam))
                 Case EM_GETFIRSTVISIBLELINE
-                    Return LineFromChar(box.Text, box.GetCharIndexFromPosition(New Drawing.Point(1, 1)))
+                    Return LineFromChar(box.Text, box.GetCharIndexFromPosition(New Drawing.Point(1, 1 + ScrollOffset(box).Y)))
             End Select
             Return 0
         End Function
@@ -138,8 +149,9 @@ Namespace SyvebexStubs
                 Dim box As TextBoxBase = TryCast(c, TextBoxBase)
                 If box IsNot Nothing AndAlso box.Focused Then
                     Dim p As Drawing.Point = box.GetPositionFromCharIndex(box.SelectionStart)
-                    x = p.X
-                    y = p.Y
+                    Dim offset As Drawing.Point = ScrollOffset(box)
+                    x = p.X - 2 * offset.X
+                    y = p.Y - 2 * offset.Y
                     Return 1
                 End If
             Next

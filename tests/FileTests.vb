@@ -105,10 +105,14 @@ Public Class FileTests
         File.WriteAllText(path, "ドロップ", Sjis)
         Ui.Fresh()
         Ui.Run(Sub()
+                   Dim asked As Integer = Ui.Messages.Count
                    Main.TextBox1.Text = "未保存"
                    Ui.Raise(Main.TextBox1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {path}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
                    Assert.Equal("ドロップ", Main.TextBox1.Text)
                    Assert.Equal(path, Main.Text)
+                   Ui.Key(Main.TextBox1, Keys.F9)
+                   Assert.Equal("", Main.TextBox1.Text)
+                   Assert.Equal(asked, Ui.Messages.Count)
                End Sub)
         Assert.Contains("未保存", File.ReadAllText(Dir & "/data/backup2.txt", Sjis))
     End Sub
@@ -132,6 +136,15 @@ Public Class FileTests
                    File.WriteAllText(path, "外で変えた", Sjis)
                    Main.ToolStripButton33.PerformClick()
                    Assert.Equal("外で変えた", Main.TextBox1.Text)
+                   Dim asked As Integer = Ui.Messages.Count
+                   Main.TextBox1.Text = "外で変えた。"
+                   Ui.Answer = DialogResult.Cancel
+                   Main.開くToolStripMenuItem.PerformClick()
+                   Assert.Equal(asked + 1, Ui.Messages.Count)
+                   Main.TextBox1.Text = "外で変えた"
+                   Main.開くToolStripMenuItem.PerformClick()
+                   Assert.Equal("", Main.TextBox1.Text)
+                   Assert.Equal(asked + 1, Ui.Messages.Count)
                End Sub)
     End Sub
 

@@ -27,22 +27,30 @@ Public Class StartTests
         Assert.Equal(path, File.ReadAllLines(Dir & "/data/history.txt", Sjis)(0))
     End Sub
 
+    ' What xdotool prints, tried until it prints the expected text, for 30 seconds at most.
+    Private Function XdotoolUntil(ByVal arguments As String, ByVal expected As Func(Of String, Boolean)) As String
+        Dim answer As String = ""
+        For i As Integer = 1 To 60
+            Dim xdotool As Process = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            answer = xdotool.StandardOutput.ReadToEnd().Trim()
+            xdotool.WaitForExit()
+            If expected(answer) Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Return answer
+    End Function
+
     <Fact>
-    Public Sub FileArgumentIsOpenWithItsPathAsTitle()
+    Public Sub FileArgumentIsOpenWithItsPathAsTitleAndNewClearsItWithoutAsking()
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "argument" & Process.GetCurrentProcess().Id & ".txt")
         File.WriteAllText(path, "シフトJISの本文", Sjis)
         Ui.Fresh()
         Dim program As Process = Process.Start(New ProcessStartInfo("mono", "Syvebex.exe """ & path & """") With {.WorkingDirectory = Dir, .UseShellExecute = False})
         Try
-            Dim found As Boolean = False
-            For i As Integer = 1 To 60
-                Dim search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --name """ & path & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                found = search.StandardOutput.ReadToEnd().Trim() <> ""
-                search.WaitForExit()
-                If found Then Exit For
-                Threading.Thread.Sleep(500)
-            Next
-            Assert.True(found)
+            Dim window As String = XdotoolUntil("search --name """ & path & """", Function(found) found <> "")
+            Assert.NotEqual("", window)
+            Process.Start("xdotool", "windowfocus --sync " & window & " key F9").WaitForExit()
+            Assert.Equal("Syvebex", XdotoolUntil("getwindowname " & window, Function(name) name = "Syvebex"))
         Finally
             program.Kill()
         End Try

@@ -64,6 +64,10 @@ Partial Public Class Form1
 #Region "フォームを開いた時の処理"
     Public Sub New()
         InitializeComponent()
+        ' Mono sizes a toolbar text box by its text and ignores its Size; a minimum width keeps
+        ' the designer's 100.
+        ToolStripTextBox1.TextBox.MinimumSize = New Size(100, 0)
+        ToolStripTextBox2.TextBox.MinimumSize = New Size(100, 0)
 
         '文字サイズ
         ToolStripComboBox1.Items.Add("8")

@@ -591,6 +591,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripButton5_Click(sender As Object, e As EventArgs) Handles ToolStripButton5.Click
+        ' Mono's TextBox throws when a long, scrolled selection is cleared, so the selection goes first.
+        TextBox1.Select(0, 0)
         TextBox1.Clear()
     End Sub
 

@@ -63,6 +63,8 @@ Partial Public Class Form1
     ''' </summary>
     Sub shinkisakusei()
         Me.Text = defoname
+        ' Mono's TextBox throws when a long, scrolled selection is cleared, so the selection goes first.
+        TextBox1.Select(0, 0)
         TextBox1.Clear()
         TextBox1.SelectionStart = 0
         TextBox1.SelectionLength = 0
@@ -698,6 +700,15 @@ Partial Public Class Form1
         Process.Start(openedfilepath)
     End Sub
 
+    ' Enter puts in CRLF, as Windows does; Mono's TextBox would put in a lone LF, and the code
+    ' splits lines on vbCrLf.
+    Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
+        If e.KeyChar = vbCr Then
+            TextBox1.SelectedText = vbCrLf
+            e.Handled = True
+        End If
+    End Sub
+
     Private Sub KeyEnter(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
         ' Each key is tested with its own If, and only one KeyCode matches per press.
         If (e.Modifiers And Keys.Control) = Keys.Control Then
@@ -815,6 +826,8 @@ Partial Public Class Form1
         ' as modified.
         If e.KeyCode = Keys.Escape Then
             '全部クリア
+            ' Mono's TextBox throws when a long, scrolled selection is cleared, so the selection goes first.
+            TextBox1.Select(0, 0)
             Me.TextBox1.Clear()
             TextBox1.SelectionStart = 0
             TextBox1.SelectionLength = 0

@@ -292,6 +292,9 @@ Public Class Form2
     End Sub
 
     Private Sub Form2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono's Application.Exit closes Form1 and then raises this event again. Form1 would then
+        ' be made anew, so that repeat is skipped.
+        If Not Application.OpenForms.OfType(Of Form1).Any() Then Exit Sub
         configkakikomi()
     End Sub
     Public Sub configkakikomi()

@@ -198,7 +198,9 @@ Public Class Form3
 
 
     Private Sub Form3_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-
+        ' Mono's Application.Exit closes Form1 and then raises this event again. Form1 would then
+        ' be made anew, so that repeat is skipped.
+        If Not Application.OpenForms.OfType(Of Form1).Any() Then Exit Sub
         configkakikomi()
 
     End Sub
@@ -798,6 +800,14 @@ Public Class Form3
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         TextBox1.Clear()
+    End Sub
+
+    ' Enter puts in CRLF, as Windows does; Mono's TextBox would put in a lone LF.
+    Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
+        If e.KeyChar = vbCr Then
+            TextBox1.SelectedText = vbCrLf
+            e.Handled = True
+        End If
     End Sub
 
     Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown

@@ -160,6 +160,43 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub EnterTypesCrLfInTheEditorAndTheTemplateBox()
+        Ui.Fresh()
+        Ui.Run(Sub()
+                   Ui.FocusEditor()
+                   Process.Start("xdotool", "key a b Return c d").WaitForExit()
+                   Ui.WaitFor(Function() Main.TextBox1.Text.EndsWith("cd"))
+                   Assert.Equal("ab" & vbCrLf & "cd", Main.TextBox1.Text)
+                   Main.改行を全て解除するToolStripMenuItem.PerformClick()
+                   Assert.Equal("abcd", Main.TextBox1.Text)
+                   Dim templates As Syvebex.Form3 = Syvebex.My.MyProject.Forms.Form3
+                   Ui.Key(Main.TextBox1, Keys.F3)
+                   templates.TextBox1.Focus()
+                   Process.Start("xdotool", "key x Return y").WaitForExit()
+                   Ui.WaitFor(Function() templates.TextBox1.Text.EndsWith("y"))
+                   Assert.Equal("x" & vbCrLf & "y", templates.TextBox1.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ALongScrolledSelectionIsClearedByEscTheClearButtonAndNew()
+        Dim path As String = TempFolder() & "/long.txt"
+        File.WriteAllText(path, String.Join(vbCrLf, Enumerable.Range(1, 100)), Sjis)
+        Ui.Fresh()
+        Ui.Run(Sub()
+                   Ui.FocusEditor()
+                   For Each clear As Action In {Sub() Ui.Key(Main.TextBox1, Keys.Escape), Sub() Main.ToolStripButton5.PerformClick(), Sub() Ui.Key(Main.TextBox1, Keys.F9)}
+                       Main.OpenFileToHistory(path)
+                       Ui.Key(Main.TextBox1, Keys.F12)
+                       Ui.WaitFor(Function() Main.ScTextBox1.Text <> "" AndAlso Main.ScTextBox1.Lines(0).Trim() <> "1")
+                       Ui.Key(Main.TextBox1, Keys.Control Or Keys.A)
+                       clear()
+                       Assert.Equal("", Main.TextBox1.Text)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub KeysMoveTheCaretAndClear()
         Ui.Fresh()
         Ui.Run(Sub()
@@ -313,6 +350,21 @@ Public Class EditTests
                    Main.引き出しをクリアするToolStripMenuItem.PerformClick()
                End Sub)
         Assert.Equal("", File.ReadAllText(Dir & "/text/dokoka.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub ToolbarBoxesKeepTheirWidthAndATypedQuickPhraseGoesIn()
+        Ui.Fresh()
+        Ui.Run(Sub()
+                   Assert.Equal({100, 100}, {Main.ToolStripTextBox1.Width, Main.ToolStripTextBox2.Width})
+                   Ui.FocusEditor()
+                   Process.Start("xdotool", "mousemove --window " & Main.ToolStripTextBox2.TextBox.Handle.ToString() & " 50 5 click 1 key x y z").WaitForExit()
+                   Ui.WaitFor(Function() Main.ToolStripTextBox2.Text.Contains("xyz"))
+                   Main.TextBox1.Text = ""
+                   Ui.Key(Main.TextBox1, Keys.Control Or Keys.Enter)
+                   Assert.Contains("xyz", Main.TextBox1.Text)
+                   Assert.StartsWith(Main.ToolStripTextBox2.Text, Main.TextBox1.Text)
+               End Sub)
     End Sub
 
     <Fact>

@@ -27,19 +27,6 @@ Public Class StartTests
         Assert.Equal(path, File.ReadAllLines(Dir & "/data/history.txt", Sjis)(0))
     End Sub
 
-    ' What xdotool prints, tried until it prints the expected text, for 30 seconds at most.
-    Private Function XdotoolUntil(ByVal arguments As String, ByVal expected As Func(Of String, Boolean)) As String
-        Dim answer As String = ""
-        For i As Integer = 1 To 60
-            Dim xdotool As Process = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            answer = xdotool.StandardOutput.ReadToEnd().Trim()
-            xdotool.WaitForExit()
-            If expected(answer) Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Return answer
-    End Function
-
     <Fact>
     Public Sub FileArgumentIsOpenWithItsPathAsTitleAndNewClearsItWithoutAsking()
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "argument" & Process.GetCurrentProcess().Id & ".txt")

@@ -312,17 +312,24 @@ Public Class SubWindowTests
     End Sub
 
     <Fact>
-    Public Sub ClosingThePhraseWindowInModeTwoEndsWithoutMainSettings()
-        Ui.Fresh()
-        Ui.Run(Sub()
-                   Main.modeFLG = 2
-                   Main.ToolStripButton1.PerformClick()
-                   Ui.Key(Phrases.DataGridView1, Keys.F9)
-                   Assert.Empty(Application.OpenForms)
-               End Sub)
-        Dim ini As String = File.ReadAllText(Dir & "/data/config1.ini", Sjis)
-        Assert.Contains("[FORM2]", ini)
-        Assert.DoesNotContain("formXc=", ini.Substring(0, ini.IndexOf("[FORM2]")))
+    Public Sub ClosingTheTemplateWindowInModesTwoAndThreeEndsWithoutMainSettings()
+        For Each mode As Integer In {2, 3}
+            Ui.Fresh()
+            ' The started program's main window is then the only one of that name.
+            Ui.Run(Sub() Main.Dispose())
+            Dim program As Process = Process.Start(New ProcessStartInfo("mono", "Syvebex.exe " & mode) With {.WorkingDirectory = Dir, .UseShellExecute = False})
+            Try
+                Dim window As String = XdotoolUntil("search --name ^Syvebex$", Function(found) found <> "")
+                ' Without a window manager the keys go to the editor, whose F2 or F3 brings the window up.
+                Process.Start("xdotool", "windowfocus --sync " & window & " key F" & mode & " sleep 1 key F9").WaitForExit()
+                Assert.True(program.WaitForExit(10000))
+            Finally
+                If Not program.HasExited Then program.Kill()
+            End Try
+            Dim ini As String = File.ReadAllText(Dir & "/data/config1.ini", Sjis)
+            Assert.Contains("[FORM" & mode & "]", ini)
+            Assert.DoesNotContain("formXc=", ini.Substring(0, ini.IndexOf("[FORM")))
+        Next
     End Sub
 
     <Fact>

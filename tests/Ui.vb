@@ -120,6 +120,19 @@ Public Module Ui
         Return folder
     End Function
 
+    ''' <summary>What xdotool prints, tried until it prints the expected text, for 30 seconds at most.</summary>
+    Public Function XdotoolUntil(ByVal arguments As String, ByVal expected As Func(Of String, Boolean)) As String
+        Dim answer As String = ""
+        For i As Integer = 1 To 60
+            Dim xdotool As Process = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            answer = xdotool.StandardOutput.ReadToEnd().Trim()
+            xdotool.WaitForExit()
+            If expected(answer) Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Return answer
+    End Function
+
     Private Sub Start()
         Environment.CurrentDirectory = Dir
         ' Mono's file dialog reopens the folder it remembers here and hangs when that folder is gone,

@@ -134,7 +134,8 @@ Namespace SyvebexStubs
                 Case EM_LINEINDEX
                     Return LineIndex(box.Text, If(wParam = -1, LineFromChar(box.Text, box.SelectionStart), wParam))
                 Case EM_GETFIRSTVISIBLELINE
-                    Return LineFromChar(box.Text, box.GetCharIndexFromPosition(New Drawing.Point(1, 1 + ScrollOffset(box).Y)))
+                    ' Mono scrolls by pixels: the line whose top is nearest the top of the box.
+                    Return LineFromChar(box.Text, box.GetCharIndexFromPosition(New Drawing.Point(1, box.Font.Height \ 2 + ScrollOffset(box).Y)))
             End Select
             Return 0
         End Function

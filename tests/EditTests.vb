@@ -142,20 +142,21 @@ Public Class EditTests
         Ui.Run(Sub()
                    Ui.FocusEditor()
                    Main.TextBox1.Text = String.Join(vbCrLf, Enumerable.Range(1, 100))
+                   Dim lineHeight As Integer = Main.TextBox1.GetPositionFromCharIndex(Main.TextBox1.GetFirstCharIndexFromLine(1)).Y - Main.TextBox1.GetPositionFromCharIndex(0).Y
+                   Dim caretY As Func(Of Integer) = Function() CInt(Main.ToolStripLabel3.Text.Split(":"c).Last())
+                   ' The gutter row nearest the caret's line, to within half a line.
+                   Dim besideCaret As Func(Of String) = Function() Main.ScTextBox1.Lines((caretY() + lineHeight \ 2) \ lineHeight).Trim()
                    Ui.Key(Main.TextBox1, Keys.F12)
                    Ui.WaitFor(Function() Main.ScTextBox1.Text <> "" AndAlso Main.ScTextBox1.Lines(0).Trim() <> "1")
-                   Dim top As Integer = CInt(Main.ScTextBox1.Lines(0))
-                   Dim bottom As Integer = top + Main.TextBox1.ClientSize.Height \ Main.TextBox1.Font.Height
-                   Assert.InRange(100, top, bottom)
-                   Dim caretY As Integer = CInt(Main.ToolStripLabel3.Text.Split(":"c).Last())
-                   Assert.InRange(caretY, 0, Main.TextBox1.ClientSize.Height - Main.TextBox1.Font.Height)
+                   Assert.InRange(caretY(), 0, Main.TextBox1.ClientSize.Height - Main.TextBox1.Font.Height)
+                   Assert.Equal("100", besideCaret())
                    Ui.Key(Main.TextBox1, Keys.F6)
                    Ui.WaitFor(Function() Main.ScTextBox1.Lines(0).Trim() = "1")
                    Assert.Equal("  1", Main.ScTextBox1.Lines(0))
                    Main.TextBox1.Select(Main.TextBox1.Text.IndexOf("60"), 0)
                    Main.TextBox1.ScrollToCaret()
-                   Ui.WaitFor(Function() Main.ScTextBox1.Text <> "" AndAlso Main.ScTextBox1.Lines(0).Trim() <> "1")
-                   Assert.InRange(CInt(Main.ScTextBox1.Lines(0)), 2, 60)
+                   Ui.WaitFor(Function() besideCaret() = "60")
+                   Assert.Equal("60", besideCaret())
                End Sub)
     End Sub
 

@@ -99,9 +99,9 @@ Partial Public Class Form1
             '問題なし
         Else
             MessageBox.Show("INIファイルが既定の場所にありません！" & vbCrLf & "(既定の場所→" & iniFilePath & ")", "起動エラー！", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            ' Close does not leave the constructor. The reads below still run, and with no file
-            ' they return their defaults.
+            ' Close does not leave the constructor, so the program ends here.
             Me.Close()
+            End
         End If
 
         'iniファイルから設定読込
@@ -434,7 +434,7 @@ Partial Public Class Form1
         If configdata(27) = 0 Then
             Try
                 Dim fileReader2 As System.IO.StreamReader
-                fileReader2 = New System.IO.StreamReader("data\start.txt", System.Text.Encoding.GetEncoding("Shift-JIS"))
+                fileReader2 = New System.IO.StreamReader(My.Application.Info.DirectoryPath & "\data\start.txt", System.Text.Encoding.GetEncoding("Shift-JIS"))
                 TextBox1.Text = fileReader2.ReadToEnd()
                 fileReader2.Close()
                 henkoCheck = TextBox1.Text

@@ -44,8 +44,8 @@ Partial Public Class Form1
     End Sub
 
     Public Sub OpenFileToHistory(FileName As String)
+        Dim sr As StreamReader = Nothing
         Try
-            Dim sr As StreamReader
             ' The file is opened before the backup step, so a missing file jumps to the message
             ' below with the editor text and the backup untouched.
             sr = New StreamReader(FileName, System.Text.Encoding.GetEncoding("Shift-JIS"))
@@ -77,6 +77,7 @@ Partial Public Class Form1
             ' Set again after ReUndoReset so it ends holding the loaded text.
             ichibansaisho = TextBox1.Text
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             MessageBox.Show("ファイルを開けませんでした。" + vbCrLf + vbCrLf + "以下の原因が考えられます。" + vbCrLf + "・ファイル名を変更した" + vbCrLf + "・ファイルを別のところに移動した" + vbCrLf + vbCrLf + FileName, FileName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub

@@ -22,9 +22,11 @@ Partial Public Class Form1
                                                                  MessageBoxButtons.YesNoCancel,
                                                                  MessageBoxIcon.Information,
                                                                  MessageBoxDefaultButton.Button1)
-                    ' Cancel falls through to Exit Sub and keeps the current text.
+                    ' Cancel falls through to Exit Sub and keeps the current text, as does a save
+                    ' whose file dialog is cancelled.
                     If result1 = DialogResult.Yes Then
                         uwagakihozon()
+                        If hoszonText = TextBox1.Text Then shinkisakusei()
                     ElseIf result1 = DialogResult.No Then
                         shinkisakusei()
                         '保存せず新規
@@ -45,6 +47,7 @@ Partial Public Class Form1
                                                                MessageBoxDefaultButton.Button1)
                 If result21 = DialogResult.Yes Then
                     uwagakihozon()
+                    shinkisakusei()
                 ElseIf result21 = DialogResult.No Then
                     shinkisakusei()
                 End If
@@ -323,7 +326,7 @@ Partial Public Class Form1
         ' shown and restored after it closes.
         If メインウィンドウを前面表示ToolStripMenuItem.Checked = True Then
             Me.TopMost = False
-            Form4.TopMost = True
+            form4New.TopMost = True
         End If
         form4New.ShowDialog()
         ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.

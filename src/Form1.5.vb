@@ -221,10 +221,11 @@ Partial Public Class Form1
                         zenkaiMoji <> SEARTXT Then
                 pos3 = 1  '直前に指定された文字を選択していない場合フラグをON
             End If
-            ' pos3 = 1 means a fresh search that starts at the caret itself.
+            ' pos3 = 1 means a fresh search that starts at the caret itself. The skip stops at the end
+            ' of the text, which the last hit may pass once it has been deleted.
             If pos3 = 1 Then
                 targetStr = TextBox1.Text.Substring(pos2) '検索開始pos以後の対象文字列から作成
-            Else targetStr = TextBox1.Text.Substring(pos2 + SEARTXT.Length) '検索開始pos以後の対象文字列から作成
+            Else targetStr = TextBox1.Text.Substring(Math.Min(pos2 + SEARTXT.Length, TextBox1.Text.Length)) '検索開始pos以後の対象文字列から作成
             End If
             secStr = SEARTXT  '検索する文字列から作成
             thirdStr = ""

@@ -510,7 +510,7 @@ Partial Public Class Form1
         Dim frm9 As New Form9
         If メインウィンドウを前面表示ToolStripMenuItem.Checked = True Then
             Me.TopMost = False
-            Form9.TopMost = True
+            frm9.TopMost = True
         End If
         frm9.ShowDialog()
         frm9.Dispose()
@@ -523,7 +523,7 @@ Partial Public Class Form1
         Dim frm14 As New Form14
         If メインウィンドウを前面表示ToolStripMenuItem.Checked = True Then
             Me.TopMost = False
-            Form14.TopMost = True
+            frm14.TopMost = True
         End If
         frm14.ShowDialog()
         frm14.Dispose()
@@ -536,7 +536,7 @@ Partial Public Class Form1
         Dim frm10 As New Form10
         If メインウィンドウを前面表示ToolStripMenuItem.Checked = True Then
             Me.TopMost = False
-            Form10.TopMost = True
+            frm10.TopMost = True
         End If
         frm10.ShowDialog()
         frm10.Dispose()
@@ -629,7 +629,7 @@ Partial Public Class Form1
         Dim frm11 As New Form11
         If メインウィンドウを前面表示ToolStripMenuItem.Checked = True Then
             Me.TopMost = False
-            Form11.TopMost = True
+            frm11.TopMost = True
         End If
         frm11.ShowDialog()
         frm11.Dispose()
@@ -642,7 +642,7 @@ Partial Public Class Form1
         Dim frm12 As New Form12
         If メインウィンドウを前面表示ToolStripMenuItem.Checked = True Then
             Me.TopMost = False
-            Form12.TopMost = True
+            frm12.TopMost = True
         End If
         frm12.ShowDialog()
         frm12.Dispose()

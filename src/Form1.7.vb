@@ -65,7 +65,7 @@ Partial Public Class Form1
                 .Replace("？", "?") _
                 .Replace("＠", "@") _
                 .Replace("［", "[") _
-                .Replace("＼", "＼") _
+                .Replace("＼", "\") _
                 .Replace("］", "]") _
                 .Replace("＾", "^") _
                 .Replace("＿", "_") _
@@ -111,7 +111,7 @@ Partial Public Class Form1
                 .Replace("?", "？") _
                 .Replace("@", "＠") _
                 .Replace("[", "［") _
-                .Replace("＼", "＼") _
+                .Replace("\", "＼") _
                 .Replace("]", "］") _
                 .Replace("^", "＾") _
                 .Replace("_", "＿") _

@@ -46,7 +46,8 @@ Public Class Form11
             MessageBox.Show("INIファイルが既定の場所にありません！" & vbCrLf & "(既定の場所→" & iniFilePath & ")", "起動エラー！", _
             MessageBoxButtons.OK, _
             MessageBoxIcon.Information)
-            Me.Close()
+            ' A form closed in its constructor is disposed before it is shown, so it closes once loaded.
+            AddHandler Load, Sub() Me.Close()
         End If
 
         configdata.Add(Me.GetIni("FORM11", "radio", "0", iniFilePath))
@@ -158,7 +159,7 @@ Public Class Form11
                         ' in characters. For "あいうえ" with position 3 and count 1: あ=2, い=4≥3,
                         ' giving "あい" + "え".
                         Do While tempstr2.Length > 0
-                            onestr = tempstr2.Remove(1)
+                            onestr = tempstr2.Substring(0, 1)
                             tempstr2 = tempstr2.Remove(0, 1)
                             onecount = System.Text.Encoding.GetEncoding(932) _
                                         .GetByteCount(onestr)
@@ -170,7 +171,7 @@ Public Class Form11
                             tempstr3 &= onestr
                             If onecount2 >= NumericUpDown2.Value Then
                                 ' If fewer characters remain than the count, Substring throws and
-                                ' the catch applies the count to the kept prefix. If the line
+                                ' the catch keeps the prefix, so all of them are deleted. If the line
                                 ' never reaches the position, i keeps the whole line.
                                 i = tempstr3 & tempstr2.Substring(NumericUpDown1.Value)
                                 Exit Try
@@ -178,7 +179,7 @@ Public Class Form11
                         Loop
 
                     Catch ex As Exception
-                        i = tempstr3.Substring(NumericUpDown1.Value)
+                        i = tempstr3
                     End Try
                 End If
             Catch ex As Exception

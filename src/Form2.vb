@@ -51,7 +51,8 @@ Public Class Form2
 
         If File.Exists(iniFilePath) = False Then
             MessageBox.Show("INIファイルが既定の場所にありません！" + vbNewLine + "(既定の場所→" + iniFilePath + ")", "起動エラー！", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.Close()
+            ' A form closed in its constructor is disposed before it is shown, so it closes once loaded.
+            AddHandler Load, Sub() Me.Close()
         End If
 
         configdata.Add(GetIni("FORM2", "formXs", "", iniFilePath))
@@ -298,6 +299,11 @@ Public Class Form2
         configkakikomi()
     End Sub
     Public Sub configkakikomi()
+        ' With nothing stored yet, the bounds from before maximizing or minimizing stand for it.
+        If configdata(0) = "" Then configdata(0) = RestoreBounds.Width.ToString
+        If configdata(1) = "" Then configdata(1) = RestoreBounds.Height.ToString
+        If configdata(2) = "" Then configdata(2) = RestoreBounds.Left.ToString
+        If configdata(3) = "" Then configdata(3) = RestoreBounds.Top.ToString
         Dim lefti As Integer
         Dim topi As Integer
 

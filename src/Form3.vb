@@ -80,10 +80,10 @@ Public Class Form3
         '---------データグリッドビューの幅を変更---------
 
         If System.IO.File.Exists(iniFilePath) = False Then
-            ' Execution continues after Close. With the file missing, every read below returns its
-            ' default.
+            ' Execution continues. With the file missing, every read below returns its default.
             MessageBox.Show("INIファイルが既定の場所にありません！" & vbCrLf & "(既定の場所→" & iniFilePath & ")", "起動エラー！", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.Close()
+            ' A form closed in its constructor is disposed before it is shown, so it closes once loaded.
+            AddHandler Load, Sub() Me.Close()
         End If
 
         ' The list positions are fixed and reused by configkakikomi: 0 width, 1 height, 2 X, 3 Y,
@@ -211,6 +211,11 @@ Public Class Form3
     ''' to it. Minimizing leaves the maximized flag as it was.
     ''' </summary>
     Sub configkakikomi()
+        ' With nothing stored yet, the bounds from before maximizing or minimizing stand for it.
+        If configdata(0) = "" Then configdata(0) = RestoreBounds.Width.ToString
+        If configdata(1) = "" Then configdata(1) = RestoreBounds.Height.ToString
+        If configdata(2) = "" Then configdata(2) = RestoreBounds.Left.ToString
+        If configdata(3) = "" Then configdata(3) = RestoreBounds.Top.ToString
         Dim formXc As Integer
         Dim formYc As Integer
         If Me.Left < 0 Then
@@ -637,7 +642,7 @@ Public Class Form3
         ' for the modal dialog and restored after it.
         If Form1.メインウィンドウを前面表示ToolStripMenuItem.Checked Then
             Form1.TopMost = False
-            Form6.TopMost = True
+            newWin.TopMost = True
         End If
         newWin.ShowDialog()
         newWin.Dispose()
@@ -912,19 +917,20 @@ Public Class Form3
     End Sub
 
     Private Sub 行削除ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 行削除ToolStripMenuItem.Click
-        DataGridView1.Rows.RemoveAt(DataGridView1.CurrentCell.RowIndex)
+        ' The removed index is kept, since deleting the last row moves the current cell up.
+        Dim sakujoRow As Integer = DataGridView1.CurrentCell.RowIndex
+        DataGridView1.Rows.RemoveAt(sakujoRow)
 
         Form1.tenpuresuu.Text = Form1.tenpuresuu.Text - 1
 
         Try
-            System.IO.File.Delete(IO.Path.Combine("text", "tp" & (DataGridView1.CurrentCell.RowIndex + 1).ToString & ".txt"))
+            System.IO.File.Delete(IO.Path.Combine("text", "tp" & (sakujoRow + 1).ToString & ".txt"))
 
         Catch ex As Exception
         End Try
         ' Files shift from the lowest number up. Example: deleting row index 4 of 20 sets the
-        ' count to 19, deletes tp5, then moves tp6→tp5 up to tp20→tp19. This relies on the current
-        ' cell staying at the removed index after RemoveAt.
-        For i As Integer = (DataGridView1.CurrentCell.RowIndex) + 1 To Form1.tenpuresuu.Text
+        ' count to 19, deletes tp5, then moves tp6→tp5 up to tp20→tp19.
+        For i As Integer = sakujoRow + 1 To Form1.tenpuresuu.Text
             '消した行目のファイルの次の行を前の行にリネーム
             Try
                 System.IO.File.Move(IO.Path.Combine("text", "tp" & (i + 1).ToString & ".txt"), IO.Path.Combine("text", "tp" & i.ToString & ".txt"))

@@ -69,7 +69,8 @@ Public Class Form5
             MessageBox.Show("INIファイルが既定の場所にありません！" & vbCrLf &
             "(既定の場所→" & iniFilePath & ")", "起動エラー！",
             MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.Close()
+            ' A form closed in its constructor is disposed before it is shown, so it closes once loaded.
+            AddHandler Load, Sub() Me.Close()
         End If
 
         'CONFIGファイル読み込み(設定をすべてここに書くと、サイズが大きくならないか→ローカル変数での制約)
@@ -218,6 +219,11 @@ Public Class Form5
         configkakikomi()
     End Sub
     Sub configkakikomi()
+        ' With nothing stored yet, the bounds from before maximizing or minimizing stand for it.
+        If configdata(0) = "" Then configdata(0) = RestoreBounds.Width.ToString
+        If configdata(1) = "" Then configdata(1) = RestoreBounds.Height.ToString
+        If configdata(2) = "" Then configdata(2) = RestoreBounds.Left.ToString
+        If configdata(3) = "" Then configdata(3) = RestoreBounds.Top.ToString
         '位置座標書き込み
         Dim stX As Integer
         Dim stY As Integer

@@ -294,6 +294,11 @@ Public Class Form7
     End Sub
 
     Sub configkakikomi()
+        ' With nothing stored yet, the bounds from before maximizing or minimizing stand for it.
+        If configdata(0) = "" Then configdata(0) = RestoreBounds.Width.ToString
+        If configdata(1) = "" Then configdata(1) = RestoreBounds.Height.ToString
+        If configdata(2) = "" Then configdata(2) = RestoreBounds.Left.ToString
+        If configdata(3) = "" Then configdata(3) = RestoreBounds.Top.ToString
         Dim formXc, formYc As Integer
         ' A minimized window reports a Left of -32000, so the position loaded at startup is
         ' written back instead.
@@ -367,7 +372,7 @@ Public Class Form7
             'ドロップされたファイル名を取得する
             textfile = e.Data.GetData(DataFormats.FileDrop)(i)
             '文字列を取得する
-            sr = New StreamReader(textfile, System.Text.Encoding.GetEncoding("Shift-JIS"))
+            sr = New StreamReader(textfile, System.Text.Encoding.GetEncoding(If(Form1.ToolStripLabel1.Text = "Shift_JIS", "Shift-JIS", "UTF-8")))
             TextBox1.Text = sr.ReadToEnd()
             sr.Close()
             '置換処理実行

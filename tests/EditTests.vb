@@ -23,6 +23,12 @@ Public Class EditTests
                    Main.ToolStripButton15.PerformClick()
                    Main.ToolStripButton16.PerformClick()
                    Assert.Equal("2件一致", Main.ToolStripLabel5.Text)
+                   Main.TextBox1.Text = "abc abc"
+                   Main.TextBox1.Select(4, 0)
+                   Main.ToolStripButton16.PerformClick()
+                   Main.TextBox1.SelectedText = ""
+                   Main.ToolStripButton16.PerformClick()
+                   Assert.Equal(0, Main.TextBox1.SelectionStart)
                    Main.ToolStripTextBox1.Text = "xyz"
                    Main.ToolStripButton16.PerformClick()
                    Assert.Equal("検索文字列は見つかりませんでした。", Ui.Messages.Last())
@@ -272,7 +278,7 @@ Public Class EditTests
             Ui.Run(Sub()
                        Main.PutIni("FORM11", "radio", radio.ToString, Dir & "\data\config1.ini")
                        Main.PutIni("FORM11", "byte", "3", Dir & "\data\config1.ini")
-                       Main.TextBox1.Text = "あいうえ" & vbCrLf & "abcd"
+                       Main.TextBox1.Text = "あいうえ" & vbCrLf & "abcd" & vbCrLf & "abc"
                        Ui.OnDialog("Form11", Sub(f)
                                                  CType(f, Syvebex.Form11).NumericUpDown1.Value = 1
                                                  CType(f, Syvebex.Form11).Button1.PerformClick()
@@ -281,7 +287,7 @@ Public Class EditTests
                        results.Add(Main.TextBox1.Text)
                    End Sub)
         Next
-        Assert.Equal({"いうえ" & vbCrLf & "bcd", "あいう" & vbCrLf & "abc", "あいえ" & vbCrLf & "abc"}, results)
+        Assert.Equal({"いうえ" & vbCrLf & "bcd" & vbCrLf & "bc", "あいう" & vbCrLf & "abc" & vbCrLf & "ab", "あいえ" & vbCrLf & "abc" & vbCrLf & "abc"}, results)
     End Sub
 
     <Fact>

@@ -19,7 +19,7 @@ Public Class FileTests
                    Ui.Answer = DialogResult.Yes
                    Ui.OnFileDialog(path)
                    Main.ToolStripButton8.PerformClick()
-                   Assert.Equal("def", Main.TextBox1.Text)
+                   Assert.Equal("", Main.TextBox1.Text)
                    Dim asked As Integer = Ui.Messages.Count
                    Main.開くToolStripMenuItem.PerformClick()
                    Assert.Equal("", Main.TextBox1.Text)

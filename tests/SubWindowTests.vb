@@ -146,6 +146,10 @@ Public Class SubWindowTests
                    Templates.行削除ToolStripMenuItem.PerformClick()
                    Assert.Equal("40", Main.tenpuresuu.Text)
                    Assert.StartsWith("【挨拶文】", TemplateFile(2))
+                   File.WriteAllText(Dir & "/text/tp39.txt", "【三九】", Sjis)
+                   grid.CurrentCell = grid(0, 39)
+                   Templates.行削除ToolStripMenuItem.PerformClick()
+                   Assert.Equal("【三九】", TemplateFile(39))
                    Templates.Close()
                End Sub)
         Assert.Contains("[FORM3]", File.ReadAllText(Dir & "/data/config1.ini", Sjis))
@@ -209,6 +213,12 @@ Public Class SubWindowTests
                    colours.Button1.PerformClick()
                End Sub)
         Assert.Contains("[FORM5]", File.ReadAllText(Dir & "/data/config1.ini", Sjis))
+        File.Delete(Dir & "/data/config1.ini")
+        Ui.Run(Sub()
+                   Main.ToolStripButton11.PerformClick()
+                   Assert.False(Application.OpenForms.OfType(Of Syvebex.Form5).Any(Function(f) f.Visible))
+               End Sub)
+        Assert.StartsWith("INIファイルが既定の場所にありません！", Ui.Messages.Last())
     End Sub
 
     <Fact>
@@ -258,7 +268,11 @@ Public Class SubWindowTests
                    replace.txtChikango.Text = "白"
                    Ui.Raise(replace.TextBox1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {folder & "/one.txt", folder & "/two.txt"}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
                    report = replace.TextBox1.Text
+                   Main.ToolStripLabel1.Text = "UTF-8"
+                   File.WriteAllText(folder & "/three.txt", "赤", System.Text.Encoding.UTF8)
+                   Ui.Raise(replace.TextBox1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {folder & "/three.txt"}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
                End Sub)
+        Assert.Equal("白" & vbCrLf, File.ReadAllText(folder & "/three.txt", System.Text.Encoding.UTF8))
         Assert.Equal("白と青" & vbCrLf & "白" & vbCrLf, File.ReadAllText(folder & "/one.txt", Sjis))
         Assert.Equal("【置換結果】" & vbCrLf & folder & "/one.txt" & vbTab & "◆2行置換しました。" & vbCrLf & folder & "/two.txt◇変更対象なし！", report)
     End Sub

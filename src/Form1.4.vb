@@ -572,6 +572,7 @@ Partial Public Class Form1
         TextBox1.SelectionLength = 0
         ichibansaisho = TextBox1.Text
         hoszonText = TextBox1.Text
+        ichibansaigo = TextBox1.Text
         henkoCheck = TextBox1.Text
         'ファイルを閉じる
         sr3.Close()

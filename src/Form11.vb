@@ -122,6 +122,8 @@ Public Class Form11
 
         Dim sono As Integer
         sono = 0
+        ' The loop ends once the last line break is consumed, so a final one is put back after it.
+        Dim owariKaigyo As Boolean = honbun.EndsWith(vbCrLf)
         Do While honbun.Length > 0
             Try
                 ' IndexOf returns -1 when no CRLF is left, so Substring throws; the catch takes
@@ -195,6 +197,7 @@ Public Class Form11
 
         ' Every line was prefixed with CRLF, so only the leading one is dropped.
         If j.Length >= 2 Then j = j.Remove(0, 2)
+        If owariKaigyo Then j &= vbCrLf
 
         If Form1.TextBox1.SelectedText.Length >= 1 Then
             Form2.phrasei = j

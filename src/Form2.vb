@@ -386,8 +386,10 @@ Public Class Form2
         If e.KeyCode = Keys.Enter Then
 
             If Form1.phraseTab.Text = "0" Then
+                If DataGridView1.CurrentRow Is Nothing Then Exit Sub
                 phrasei = DataGridView1.CurrentRow.Cells(0).Value
             Else
+                If DataGridView2.CurrentRow Is Nothing Then Exit Sub
                 phrasei = DataGridView2.CurrentRow.Cells(0).Value
             End If
 

@@ -179,10 +179,10 @@ Public Class Form3
 
                 If linei.Remove(1).Contains("【") AndAlso linei.Contains("】") Then
                     Dim intPos19 As Integer = linei.IndexOf("】")
-                    ' This drops everything through 】 and one character after it. For "【挨拶】" +
-                    ' CRLF + body, Remove(0, 5) leaves the LF in front of the body. An empty file
-                    ' ends in the catch with the text unchanged.
-                    linei = linei.Remove(0, intPos19 + 2)
+                    ' This drops everything through 】 and the line break after it. For "【挨拶】" +
+                    ' CRLF + body, Remove(0, 6) leaves the body. An empty file ends in the catch
+                    ' with the text unchanged.
+                    linei = linei.Remove(0, intPos19 + 3)
                 End If
             Catch ex As Exception
 

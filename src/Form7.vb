@@ -58,7 +58,8 @@ Public Class Form7
 
         If System.IO.File.Exists(iniFilePath) = False Then
             MessageBox.Show("INIファイルが既定の場所にありません！" & vbCrLf & "(既定の場所→" & iniFilePath & ")", "起動エラー！", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.Close()
+            ' A form closed in its constructor is disposed before it is shown, so it closes once loaded.
+            AddHandler Load, Sub() Me.Close()
         End If
 
         configdata.Add(GetIni("FORM7", "formXs", "", iniFilePath))
@@ -99,7 +100,7 @@ Public Class Form7
         ' Any exception ends the loop; kekkabun keeps the lines built so far and is still passed
         ' on below.
         Try
-            For i = 0 To nangyou
+            For i = 0 To nangyou - 1
                 shorimoji = okikae(i)
                 ' Both filters must be found in the same line; an empty filter box matches every
                 ' line, since Contains("") is True.
@@ -254,6 +255,7 @@ Public Class Form7
     Sub ChikanSuruchika(ByVal chikanMode As Integer)
 
         okikae.Clear()
+        nangyou = 0
 
         ' Checked before the lines are split, so an empty search string never reaches chikan.
         If txtTaisho.Text = "" Then

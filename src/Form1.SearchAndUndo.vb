@@ -650,7 +650,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub SetLineNo()
-        Dim topLine As Integer = SendMessage(TextBox1.Handle, &HCE, 0, 0) + 1  '表示されている先頭行
+        Dim topLine As Integer = SendMessage(TextBox1.Handle, EM_GETFIRSTVISIBLELINE, 0, 0) + 1  '表示されている先頭行
         Dim gyou As Integer
         Dim bangou As String = ""
         ' Exactly 120 numbers are always written, starting at the top visible line, whatever the

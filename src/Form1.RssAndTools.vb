@@ -467,7 +467,6 @@ Partial Public Class Form1
                 Form2.WindowState = System.Windows.Forms.FormWindowState.Normal
             End If
             Form2.TabControl1.SelectedIndex = Integer.Parse(phraseTab.Text)
-            Dim tabn As Integer = Integer.Parse(phraseTab.Text)
         End If
 
         Me.Size = New System.Drawing.Size(ht / 2, wd)

@@ -463,10 +463,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub 現在日時を挿入ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 現在日時を挿入ToolStripMenuItem.Click
-        Dim nowTime As DateTime = DateTime.Now
         ' ToString uses the current culture's default format. The date is inserted through
         ' phraseInsert like any other phrase.
-        Form2.phrasei = nowTime.ToString
+        Form2.phrasei = DateTime.Now.ToString
         Form2.phraseInsert()
     End Sub
 

@@ -16,10 +16,9 @@ Public Class Form11
     ByVal Defaults As String, _
     ByVal Filename As String) As String
         Dim ResultStr As String
-        Dim RtnLen As Integer
 
         ResultStr = Space(255)
-        RtnLen = GetPrivateProfileString(ApName, KeyName, Defaults, _
+        GetPrivateProfileString(ApName, KeyName, Defaults, _
             ResultStr, Len(ResultStr), Filename)
         ' Cuts the 255-character buffer at the first null.
         GetIni = Strings.Left(ResultStr, InStr(ResultStr, vbNullChar) - 1)

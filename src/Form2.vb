@@ -24,16 +24,13 @@ Public Class Form2
 
     Public Function GetIni(ByVal ApName As String, ByVal KeyName As String, ByVal Defaults As String, ByVal Filename As String) As String
         'Get
-        Dim iniValue As String
         Dim stringBuf As String
 
         ' The ANSI call writes into this 255-character buffer and ends the value with a null. Only
         ' the text before the first null is kept, so longer values are cut short.
         stringBuf = Space(255)
         GetPrivateProfileString(ApName, KeyName, Defaults, stringBuf, Len(stringBuf), Filename)
-        iniValue = Strings.Left(stringBuf, InStr(stringBuf, vbNullChar) - 1)
-
-        Return iniValue
+        Return Strings.Left(stringBuf, InStr(stringBuf, vbNullChar) - 1)
     End Function
 
     Public Sub PutIni(ByVal ApName As String, ByVal KeyName As String, ByVal Param As String, ByVal Filename As String)
@@ -47,7 +44,6 @@ Public Class Form2
 
     Public Sub New()
         InitializeComponent()
-        Dim configdata2 As New ArrayList
 
         If File.Exists(iniFilePath) = False Then
             MessageBox.Show("INIファイルが既定の場所にありません！" + vbNewLine + "(既定の場所→" + iniFilePath + ")", "起動エラー！", MessageBoxButtons.OK, MessageBoxIcon.Information)

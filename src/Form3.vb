@@ -30,13 +30,12 @@ Public Class Form3
     ) As String
 
         Dim st As String
-        Dim r As Integer
 
         ' 読み込み用の文字列の確保
         st = Space(255)
 
         ' INIファイルの読み込み
-        r = GetPrivateProfileString(
+        GetPrivateProfileString(
                 ApName, KeyName, Defaults, st, Len(st), Filename
             )
         ' nullまでの副文字列を持ってくる
@@ -75,7 +74,6 @@ Public Class Form3
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
-        Dim nameList As New ArrayList
 
         '---------データグリッドビューの幅を変更---------
 
@@ -132,7 +130,6 @@ Public Class Form3
     End Sub
 
     Sub Form2_Sown() Handles Me.Shown
-        Dim e2 As Exception
         DataGridView1.Select()
 
         ' If the saved row is past the end of the grid, scrolling throws. The row is then reset to
@@ -145,7 +142,7 @@ Public Class Form3
             Try
 
                 DataGridView1.FirstDisplayedScrollingRowIndex = Form1.selectedCellNoTP
-            Catch e2
+            Catch ex As Exception
                 Form1.selectedCellNoTP = 0
                 Continue While
             End Try
@@ -165,12 +162,6 @@ Public Class Form3
 
 
     Private Sub phraseInsert()
-        Dim inPos As Integer
-        inPos = Form1.TextBox1.SelectionStart()
-        ' 入力位置までの文字列を取得する
-        Dim inPosStr As String
-        inPosStr = Form1.TextBox1.Text.Substring(0, inPos)
-
         ' ファイルを読み取る
         Dim linei As String
         Using sr As New System.IO.StreamReader(fileurl, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -558,14 +549,8 @@ Public Class Form3
     End Sub
 
     Private Sub InsertTemplate()
-        Dim inPos As Integer
-
         If DataGridView1.CurrentCell.ColumnIndex = 0 Then
 
-            inPos = Form1.TextBox1.SelectionStart
-            ' 入力位置までの文字列を取得する
-            Dim inPosStr As String
-            inPosStr = Form1.TextBox1.Text.Substring(0, inPos)
             Dim fileID As String = "text\tp" & (DataGridView1.CurrentCell.RowIndex + 1).ToString & ".txt"
             ' ファイルを読み取る
             Dim linei As String

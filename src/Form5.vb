@@ -17,7 +17,6 @@ Public Class Form5
       ByVal Defaults As String, ByVal Filename As String) As String
 
         Dim ws As String
-        Dim moji As String
 
         ' The buffer holds 255 characters, so a stored value longer than 254 characters comes back
         ' shortened.
@@ -27,9 +26,7 @@ Public Class Form5
         ' The API writes the value into the space-filled buffer followed by a null character;
         ' everything from that null on is cut off, so a stored "120" comes back as "120" rather
         ' than padded with spaces.
-        moji = Microsoft.VisualBasic.Left(ws, InStr(ws, vbNullChar) - 1)
-
-        GetIni = moji
+        GetIni = Microsoft.VisualBasic.Left(ws, InStr(ws, vbNullChar) - 1)
 
     End Function
 
@@ -61,8 +58,6 @@ Public Class Form5
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
-
-        Dim configdata2 As New ArrayList()
 
         '起動前に必要ファイルがあるかどうかをチェック
         If Not File.Exists(iniFilePath) Then

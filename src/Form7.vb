@@ -54,7 +54,6 @@ Public Class Form7
         InitializeComponent()
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
-        Dim configdatas As New ArrayList
 
         If System.IO.File.Exists(iniFilePath) = False Then
             MessageBox.Show("INIファイルが既定の場所にありません！" & vbCrLf & "(既定の場所→" & iniFilePath & ")", "起動エラー！", MessageBoxButtons.OK, MessageBoxIcon.Information)

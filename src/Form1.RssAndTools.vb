@@ -556,9 +556,9 @@ Partial Public Class Form1
         Call wabiMouikkoOpen()
     End Sub
 
-    Private Function wabiMouikkoOpen()
+    Private Sub wabiMouikkoOpen()
         System.Diagnostics.Process.Start(My.Application.Info.DirectoryPath & IO.Path.DirectorySeparatorChar & "Syvebex.exe")
-    End Function
+    End Sub
 
     Private Sub どこかに保存ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles どこかに保存ToolStripMenuItem.Click
         If TextBox1.SelectedText = "" Then

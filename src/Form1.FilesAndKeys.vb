@@ -15,7 +15,7 @@ Partial Public Class Form1
                 Exit Sub
             Else
                 '開いているがタイトルバーにファイル名が入っていない
-                If hoszonText <> TextBox1.Text Then
+                If hozonText <> TextBox1.Text Then
                     '開いているがタイトルバーにファイル名が入っていない  状態が変わってる
                     Dim result1 As DialogResult = MessageBox.Show("現在の編集をファイルに保存しますか？",
                                                                  "確認",
@@ -26,7 +26,7 @@ Partial Public Class Form1
                     ' whose file dialog is cancelled.
                     If result1 = DialogResult.Yes Then
                         uwagakihozon()
-                        If hoszonText = TextBox1.Text Then shinkisakusei()
+                        If hozonText = TextBox1.Text Then shinkisakusei()
                     ElseIf result1 = DialogResult.No Then
                         shinkisakusei()
                         '保存せず新規
@@ -38,7 +38,7 @@ Partial Public Class Form1
         Else
             '開いていておそらくタイトルにファイル名が入っている
 
-            If hoszonText <> TextBox1.Text Then
+            If hozonText <> TextBox1.Text Then
                 Dim result21 As DialogResult = MessageBox.Show("現在開いているファイルは内容が更新されています。" + vbNewLine +
                                                                "内容を保存しますか？",
                                                                "確認",
@@ -111,7 +111,7 @@ Partial Public Class Form1
                 If ToolStripLabel1.Text = "Shift_JIS" Then
                     Dim sr1 As New System.IO.StreamReader(myStream, System.Text.Encoding.GetEncoding("shift_jis"))
                     TextBox1.Text = sr1.ReadToEnd()
-                    hoszonText = TextBox1.Text
+                    hozonText = TextBox1.Text
                     ichibansaisho = TextBox1.Text
                     ichibansaigo = TextBox1.Text
                     ' Setting henkoCheck to the loaded text keeps the modified mark out of the
@@ -121,7 +121,7 @@ Partial Public Class Form1
                 Else
                     Dim sr2 As New System.IO.StreamReader(myStream, System.Text.Encoding.GetEncoding("UTF-8"))
                     TextBox1.Text = sr2.ReadToEnd()
-                    hoszonText = TextBox1.Text
+                    hozonText = TextBox1.Text
                     ichibansaisho = TextBox1.Text
                     ichibansaigo = TextBox1.Text
                     henkoCheck = TextBox1.Text
@@ -172,7 +172,7 @@ Partial Public Class Form1
         ' their old values and the text still shows as modified.
         hozonNichiji = DateTime.Now
         Label1.Text = "上書き保存(" & hozonNichiji.ToString & ")"
-        hoszonText = TextBox1.Text
+        hozonText = TextBox1.Text
         ichibansaigo = TextBox1.Text
         henkoCheck = TextBox1.Text
         closecheck = TextBox1.Text
@@ -225,7 +225,7 @@ Partial Public Class Form1
             hozonNichiji = DateTime.Now
             Label1.Text = "上書き保存(" & hozonNichiji.ToString & ")"
 
-            hoszonText = TextBox1.Text
+            hozonText = TextBox1.Text
             ichibansaigo = TextBox1.Text
             henkoCheck = TextBox1.Text
             closecheck = TextBox1.Text
@@ -571,7 +571,7 @@ Partial Public Class Form1
         TextBox1.SelectionStart = 0
         TextBox1.SelectionLength = 0
         ichibansaisho = TextBox1.Text
-        hoszonText = TextBox1.Text
+        hozonText = TextBox1.Text
         ichibansaigo = TextBox1.Text
         henkoCheck = TextBox1.Text
         'ファイルを閉じる
@@ -678,7 +678,7 @@ Partial Public Class Form1
             TextBox1.Text = sr.ReadToEnd()
             'ファイルを閉じる
             sr.Close()
-            hoszonText = TextBox1.Text
+            hozonText = TextBox1.Text
             henkoCheck = TextBox1.Text
         Catch ex As Exception
             MessageBox.Show("ファイルを開けませんでした。" &
@@ -871,13 +871,13 @@ Partial Public Class Form1
             ' 検索
 
             shikakuKensakuFLG = 1
-            KensakuKensakwuUeVer()
+            KensakuKensakuUeVer()
         End If
         If e.KeyCode = Keys.F8 Then
             ' 検索2
 
             shikakuKensakuFLG = 1
-            KensakuKensakwu()
+            KensakuKensaku()
         End If
         If e.KeyCode = Keys.F6 Then
             ' 最初へ

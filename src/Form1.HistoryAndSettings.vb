@@ -63,7 +63,7 @@ Partial Public Class Form1
             End If
             TextBox1.Text = sr.ReadToEnd()
 
-            hoszonText = TextBox1.Text
+            hozonText = TextBox1.Text
             ichibansaisho = TextBox1.Text
             '「変更を破棄する？」ダイアログで必要
             henkoCheck = TextBox1.Text

@@ -112,14 +112,14 @@ Partial Public Class Form1
 
 
     Private Sub ToolStripButton17_Click(sender As Object, e As EventArgs) Handles ToolStripButton17.Click
-        KensakuKensakwuUeVer()
+        KensakuKensakuUeVer()
     End Sub
 
     Private Sub ToolStripButton16_Click(sender As Object, e As EventArgs) Handles ToolStripButton16.Click
-        KensakuKensakwu()
+        KensakuKensaku()
     End Sub
 
-    Public Sub KensakuKensakwuUeVer()
+    Public Sub KensakuKensakuUeVer()
 
         Dim SEARTXT As String
         If shikakuKensakuFLG = 1 Then
@@ -190,7 +190,7 @@ Partial Public Class Form1
         shikakuKensakuFLG = 0
     End Sub
 
-    Public Sub KensakuKensakwu()
+    Public Sub KensakuKensaku()
 
         Dim SEARTXT As String
         If shikakuKensakuFLG = 1 Then
@@ -296,7 +296,7 @@ Partial Public Class Form1
 
     Private Sub ToolStripTextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles ToolStripTextBox1.KeyDown
         If e.KeyCode = Keys.Enter Then
-            KensakuKensakwu()
+            KensakuKensaku()
         End If
     End Sub
 

@@ -480,7 +480,7 @@ Partial Public Class Form1
                 ReUndoReset()
                 ichibansaisho = TextBox1.Text
                 ichibansaigo = TextBox1.Text
-                hoszonText = TextBox1.Text
+                hozonText = TextBox1.Text
                 henkoCheck = TextBox1.Text
                 Me.Text = cmds(1)
                 openedfilepath = cmds(1)

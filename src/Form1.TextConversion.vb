@@ -141,14 +141,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        CangeRirekiOrButton()
+        ChangeRirekiOrButton()
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        CangeRirekiOrButton()
+        ChangeRirekiOrButton()
     End Sub
 
-    Private Sub CangeRirekiOrButton()
+    Private Sub ChangeRirekiOrButton()
         ' configdata(36) is 1 while the panel is open and 0 while it is collapsed. configdata(32)
         ' holds the width to restore.
         If configdata(36) = 0 Then

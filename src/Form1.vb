@@ -11,7 +11,7 @@ Partial Public Class Form1
     Public labelrenewal As Integer '余分な改行を削除している数(タイトル表示用)
     Public textsize As Integer 'textboxの文字の大きさ
     Private viewer As MyClipboardViewer
-    Dim hoszonText As String 'バックアップを置く場所
+    Dim hozonText As String 'バックアップを置く場所
     Dim henkoCheck As String '何らかの変化があるかを調べる用
     ''' <summary>
     ''' This also starts at DateTime.MinValue, so any elapsed-time check against it passes at once

@@ -118,7 +118,7 @@ Public Class Form2
     ''' Form1.selectedCellNoPH serves both pages, and 0 means there is nothing to restore. An index
     ''' past the last row throws, so it is reset to 0.
     ''' </summary>
-    Public Sub Form2_Sown() Handles Me.Shown
+    Public Sub Form2_Shown() Handles Me.Shown
         TabControl1.SelectedIndex = Integer.Parse(Form1.phraseTab.Text)
 
         If Integer.Parse(Form1.phraseTab.Text) = 0 Then

@@ -129,7 +129,7 @@ Public Class Form3
         End If
     End Sub
 
-    Sub Form2_Sown() Handles Me.Shown
+    Sub Form3_Shown() Handles Me.Shown
         DataGridView1.Select()
 
         ' If the saved row is past the end of the grid, scrolling throws. The row is then reset to
@@ -244,7 +244,7 @@ Public Class Form3
         PutIni("FORM3", "columns0", DataGridView1.Columns(0).Width.ToString, iniFilePath)
         PutIni("FORM3", "kugiri", SplitContainer1.SplitterDistance.ToString, iniFilePath)
         PutIni("FORM3", "maximization", configdata(6), iniFilePath)
-        ' The current row is saved for the next opening, where Form2_Sown scrolls to it.
+        ' The current row is saved for the next opening, where Form3_Shown scrolls to it.
         Form1.selectedCellNoTP = DataGridView1.CurrentCell.RowIndex
         ' In mode 3, closing this window ends the whole application.
         If Form1.modeFLG = 3 Then

@@ -734,7 +734,7 @@ Partial Public Class Form1
             If e.KeyCode = Keys.B Then
                 'ctr+bのとき
 
-                eseEeeMode()
+                tripleEyeMode()
             End If
             If e.KeyCode = Keys.N Then
                 'ctr+Nのとき

@@ -428,11 +428,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripButton32_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton32.Click
-        ' wd holds the working-area height and ht holds its width. The main window takes the left
+        ' wd and ht are the working area's width and height. The main window takes the left
         ' half, Form3 the third quarter and Form2 the last quarter. On a 1920-wide area that is
         ' widths of 960, 480 and 480 at x = 0, 960 and 1440.
-        Dim wd = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height
-        Dim ht = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width
+        Dim ht = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height
+        Dim wd = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width
 
         ' template.Text and phrase.Text hold "0" until their window has been shown here, and "1"
         ' after that. Later clicks only restore a minimised window.
@@ -469,13 +469,13 @@ Partial Public Class Form1
             Form2.TabControl1.SelectedIndex = Integer.Parse(phraseTab.Text)
         End If
 
-        Me.Size = New System.Drawing.Size(ht / 2, wd)
-        Form2.Size = New System.Drawing.Size(ht / 4, wd)
-        Form3.Size = New System.Drawing.Size(ht / 4, wd)
+        Me.Size = New System.Drawing.Size(wd / 2, ht)
+        Form2.Size = New System.Drawing.Size(wd / 4, ht)
+        Form3.Size = New System.Drawing.Size(wd / 4, ht)
 
         Me.Location = New Point(0, 0)
-        Form3.Location = New Point(ht / 2, 0)
-        Form2.Location = New Point(ht * 0.75, 0)
+        Form3.Location = New Point(wd / 2, 0)
+        Form2.Location = New Point(wd * 0.75, 0)
 
         TextBox1.Focus()
 

@@ -481,9 +481,9 @@ Partial Public Class Form1
 
     Private Sub ToolStripButton22_Click(sender As Object, e As EventArgs) Handles ToolStripButton22.Click
         'TripleEYE MODEに切り換える
-        eseEeeMode()
+        tripleEyeMode()
     End Sub
-    Public Sub eseEeeMode()
+    Public Sub tripleEyeMode()
         'TripleEYE MODEに切り換える
         If configdata(15) = 0 Then
             configdata(15) = 1

@@ -128,27 +128,27 @@ Public Class Form5
     End Sub
 
     Private Sub ChangeColorByText2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtRed.Leave, txtGreen.Leave, txtBlue.Leave
-        colorfulVoice()
+        ChangeColorByText()
     End Sub
     Private Sub ChangeColorByTextRED(ByVal sender As System.Object, ByVal e As KeyEventArgs) Handles txtRed.KeyDown
         If e.KeyCode = Keys.Enter Then
             '4.1ver proc_Error_ChangeColorByText. Enterを押した後に「エラー音」
-            colorfulVoice()
-            ' Moving the focus fires txtRed.Leave, which runs colorfulVoice a second time.
+            ChangeColorByText()
+            ' Moving the focus fires txtRed.Leave, which runs ChangeColorByText a second time.
             txtGreen.Focus()
         End If
     End Sub
     Private Sub ChangeColorByTextGREEN(ByVal sender As System.Object, ByVal e As KeyEventArgs) Handles txtGreen.KeyDown
         If e.KeyCode = Keys.Enter Then
             '4.1ver proc_Error_ChangeColorByText. Enterを押した後に「エラー音」
-            colorfulVoice()
+            ChangeColorByText()
             txtBlue.Focus()
         End If
     End Sub
     Private Sub ChangeColorByTextBLUE(ByVal sender As System.Object, ByVal e As KeyEventArgs) Handles txtBlue.KeyDown
         If e.KeyCode = Keys.Enter Then
             '4.1ver proc_Error_ChangeColorByText. Enterを押した後に「エラー音」
-            colorfulVoice()
+            ChangeColorByText()
             tbColor16.Focus()
         End If
     End Sub
@@ -166,7 +166,7 @@ Public Class Form5
             txtRed.Focus()
         End If
     End Sub
-    Sub colorfulVoice()
+    Sub ChangeColorByText()
         '値が0～255 0～255 0～255の範囲かチェックする。ダメなら処理を終わる。
         Dim red As Integer
         Dim green As Integer
@@ -299,7 +299,7 @@ Public Class Form5
         txtGreen.Text = randNum.Next(0, 256)
         txtBlue.Text = randNum.Next(0, 256)
 
-        colorfulVoice()
+        ChangeColorByText()
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
@@ -308,7 +308,7 @@ Public Class Form5
         txtGreen.Text = txtGreen.Text - 10
         txtBlue.Text = txtBlue.Text - 10
 
-        colorfulVoice()
+        ChangeColorByText()
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
@@ -317,7 +317,7 @@ Public Class Form5
         txtGreen.Text = txtGreen.Text + 10
         txtBlue.Text = txtBlue.Text + 10
 
-        colorfulVoice()
+        ChangeColorByText()
     End Sub
 
     Private Sub tbColor16_Enter(sender As Object, e As EventArgs) Handles tbColor16.Enter

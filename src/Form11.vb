@@ -109,10 +109,10 @@ Public Class Form11
             honbun = Form1.TextBox1.Text
         End If
 
-        Dim i As String
-        Dim j As String
-        i = ""
-        j = ""
+        Dim gyou As String
+        Dim kekkabun As String
+        gyou = ""
+        kekkabun = ""
         If RadioButton3.Checked Then
             ' Position 0 falls back to line-start mode, and that switched mode is what gets saved
             ' on close.
@@ -127,10 +127,10 @@ Public Class Form11
             Try
                 ' IndexOf returns -1 when no CRLF is left, so Substring throws; the catch takes
                 ' the rest as the last line and sets sono so the loop stops after it.
-                i = honbun.Substring(0, (honbun.IndexOf(vbCrLf)))
+                gyou = honbun.Substring(0, (honbun.IndexOf(vbCrLf)))
             Catch ex As Exception
                 'ここだったらその後の改行はできないので終了
-                i = honbun
+                gyou = honbun
                 sono = 1
             End Try
             ' On the last line this removes one character (-1 + 2 = 1), but sono ends the loop
@@ -138,13 +138,13 @@ Public Class Form11
             honbun = honbun.Remove(0, honbun.IndexOf(vbCrLf) + 2)
             Try
                 If RadioButton1.Checked Then
-                    i = i.Substring(NumericUpDown1.Value)
+                    gyou = gyou.Substring(NumericUpDown1.Value)
                 ElseIf RadioButton2.Checked Then
                     ' For "abcde" with count 2 this keeps "ab" + "c".
-                    i = i.Substring(0, i.Length - NumericUpDown1.Value)
+                    gyou = gyou.Substring(0, gyou.Length - NumericUpDown1.Value)
                 Else
                     Dim tempstr2 As String
-                    tempstr2 = i
+                    tempstr2 = gyou
                     Dim onestr As String
                     Dim onecount As Integer
                     Dim onecount2 As Integer
@@ -173,36 +173,36 @@ Public Class Form11
                             If onecount2 >= NumericUpDown2.Value Then
                                 ' If fewer characters remain than the count, Substring throws and
                                 ' the catch keeps the prefix, so all of them are deleted. If the line
-                                ' never reaches the position, i keeps the whole line.
-                                i = tempstr3 & tempstr2.Substring(NumericUpDown1.Value)
+                                ' never reaches the position, gyou keeps the whole line.
+                                gyou = tempstr3 & tempstr2.Substring(NumericUpDown1.Value)
                                 Exit Try
                             End If
                         Loop
 
                     Catch ex As Exception
-                        i = tempstr3
+                        gyou = tempstr3
                     End Try
                 End If
             Catch ex As Exception
                 ' A line too short for the requested deletion becomes empty instead of stopping
                 ' the run.
-                i = ""
+                gyou = ""
             End Try
 
-            j = j & vbCrLf & i
+            kekkabun = kekkabun & vbCrLf & gyou
 
             If sono = 1 Then Exit Do
         Loop
 
         ' Every line was prefixed with CRLF, so only the leading one is dropped.
-        If j.Length >= 2 Then j = j.Remove(0, 2)
-        If owariKaigyo Then j &= vbCrLf
+        If kekkabun.Length >= 2 Then kekkabun = kekkabun.Remove(0, 2)
+        If owariKaigyo Then kekkabun &= vbCrLf
 
         If Form1.TextBox1.SelectedText.Length >= 1 Then
-            Form2.phrasei = j
+            Form2.phrasei = kekkabun
             Form2.phraseInsert()
         Else
-            Form1.TextBox1.Text = j
+            Form1.TextBox1.Text = kekkabun
             Form1.TextBox1.SelectionStart = 0
             Form1.TextBox1.SelectionLength = 0
         End If

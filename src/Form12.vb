@@ -64,13 +64,13 @@ Public Class Form12
                 Next
             End If
         Next
-        Dim j As String = String.Join(vbCrLf, gyou)
+        Dim kekkabun As String = String.Join(vbCrLf, gyou)
 
         If Form1.TextBox1.SelectedText.Length >= 1 Then
-            Form2.phrasei = j
+            Form2.phrasei = kekkabun
             Form2.phraseInsert()
         Else
-            Form1.TextBox1.Text = j
+            Form1.TextBox1.Text = kekkabun
             Form1.TextBox1.SelectionStart = 0
             Form1.TextBox1.SelectionLength = 0
         End If

@@ -25,20 +25,20 @@ Public Class Form14
         ' With N = 2, "a b c d e" (one per line) becomes "a b", a blank line, "c d", a blank line,
         ' "e". No break is added after the last line.
         Dim gyou() As String = honbun.Split(New String() {vbCrLf}, StringSplitOptions.None)
-        Dim j As String = ""
+        Dim kekkabun As String = ""
         For i As Integer = 0 To gyou.Length - 1
-            j &= gyou(i)
+            kekkabun &= gyou(i)
             If i < gyou.Length - 1 Then
-                j &= vbCrLf
-                If (i + 1) Mod NumericUpDown1.Value = 0 Then j &= vbCrLf
+                kekkabun &= vbCrLf
+                If (i + 1) Mod NumericUpDown1.Value = 0 Then kekkabun &= vbCrLf
             End If
         Next
 
         If Form1.TextBox1.SelectedText.Length >= 1 Then
-            Form2.phrasei = j
+            Form2.phrasei = kekkabun
             Form2.phraseInsert()
         Else
-            Form1.TextBox1.Text = j
+            Form1.TextBox1.Text = kekkabun
             Form1.TextBox1.SelectionStart = 0
             Form1.TextBox1.SelectionLength = 0
         End If

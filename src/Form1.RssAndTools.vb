@@ -23,10 +23,10 @@ Partial Public Class Form1
             'フォームを無効にしたことをすぐに表示する
             Application.DoEvents()
             For t = 0 To (rssNews.Count - 1)
-                Dim byteArrayDate As Byte() = web.DownloadData(rssNews(t)) 'Rss()をここで取得
+                Dim byteArrayData As Byte() = web.DownloadData(rssNews(t)) 'Rss()をここで取得
 
                 ' The body is always decoded as UTF-8, whatever encoding the feed declares.
-                buf2 = System.Text.Encoding.GetEncoding("UTF-8").GetString(byteArrayDate)
+                buf2 = System.Text.Encoding.GetEncoding("UTF-8").GetString(byteArrayData)
 
                 ' The first <title> in the document is taken as the feed name. If no "</title>"
                 ' follows, the next Remove throws and the outer Catch reports an error for the
@@ -111,8 +111,8 @@ Partial Public Class Form1
         Try
 
             For t = 0 To (rssNews.Count - 1)
-                Dim byteArrayDate As Byte() = web.DownloadData(rssNews(t)) 'Rss()をここで取得
-                buf2 = System.Text.Encoding.GetEncoding("UTF-8").GetString(byteArrayDate)
+                Dim byteArrayData As Byte() = web.DownloadData(rssNews(t)) 'Rss()をここで取得
+                buf2 = System.Text.Encoding.GetEncoding("UTF-8").GetString(byteArrayData)
 
                 ' Loop Until runs the body once before testing, so every feed must contain at
                 ' least one complete item.
@@ -139,53 +139,53 @@ Partial Public Class Form1
 
             'ここからシリアライズを行う。
             For t = 0 To (ayDate1.Count - 1)
-                Dim timeZone As String
+                Dim sortKey As String
                 ' Only GMT dates are converted to local time. Dates with a numeric offset are
                 ' keyed as written, with no adjustment for the offset.
                 If ayDate1.Item(t).ToString.IndexOf("GMT)") > 0 Then
-                    Dim tryOba As DateTimeOffset
+                    Dim pubDate As DateTimeOffset
                     ' The item ends in " (" & pubDate & ")", so the 29 characters before the final
                     ' ")" are a date such as "Mon, 02 Jan 2006 15:04:05 GMT". This assumes a
                     ' two-digit day.
-                    tryOba = DateTimeOffset.Parse(ayDate1.Item(t).ToString.Substring(ayDate1.Item(t).length - 30, 29))
-                    tryOba = tryOba.ToLocalTime()
+                    pubDate = DateTimeOffset.Parse(ayDate1.Item(t).ToString.Substring(ayDate1.Item(t).length - 30, 29))
+                    pubDate = pubDate.ToLocalTime()
 
-                    Dim ip As New System.Globalization.CultureInfo("en-US")
+                    Dim enUS As New System.Globalization.CultureInfo("en-US")
                     ' Dropping the last 32 characters removes " (", the 29-character date and ")".
                     ' The new text uses en-US names so the month replacements below still match.
                     ' It has no comma after the weekday and always carries the literal label
                     ' "+0900", while the hours come from ToLocalTime.
-                    ayDate1.Item(t) = ayDate1.Item(t).ToString.Substring(0, ayDate1.Item(t).length - 32) & ("(") & tryOba.ToString("ddd dd MMM yyyy HH:mm:ss", ip) & (" +0900)")
+                    ayDate1.Item(t) = ayDate1.Item(t).ToString.Substring(0, ayDate1.Item(t).length - 32) & ("(") & pubDate.ToString("ddd dd MMM yyyy HH:mm:ss", enUS) & (" +0900)")
                 End If
                 ' Every entry now ends in "dd MMM yyyy HH:mm:ss +zzzz)", so 27 characters back
                 ' from the end is the day and the next 20 characters run through the seconds. A
                 ' one-digit day or a date without seconds shifts this window.
-                timeZone = ayDate1.Item(t).ToString.Substring(ayDate1.Item(t).length - 27, 20)
-                System.Console.WriteLine(timeZone)
-                timeZone = timeZone.Replace(" ", "")
-                timeZone = timeZone.Replace(":", "")
-                timeZone = timeZone.Replace("Jan", "01")
-                timeZone = timeZone.Replace("Feb", "02")
-                timeZone = timeZone.Replace("Mar", "03")
-                timeZone = timeZone.Replace("Apr", "04")
-                timeZone = timeZone.Replace("May", "05")
-                timeZone = timeZone.Replace("Jun", "06")
-                timeZone = timeZone.Replace("Jul", "07")
-                timeZone = timeZone.Replace("Aug", "08")
-                timeZone = timeZone.Replace("Sep", "09")
-                timeZone = timeZone.Replace("Oct", "10")
-                timeZone = timeZone.Replace("Nov", "11")
-                timeZone = timeZone.Replace("Dec", "12")
+                sortKey = ayDate1.Item(t).ToString.Substring(ayDate1.Item(t).length - 27, 20)
+                System.Console.WriteLine(sortKey)
+                sortKey = sortKey.Replace(" ", "")
+                sortKey = sortKey.Replace(":", "")
+                sortKey = sortKey.Replace("Jan", "01")
+                sortKey = sortKey.Replace("Feb", "02")
+                sortKey = sortKey.Replace("Mar", "03")
+                sortKey = sortKey.Replace("Apr", "04")
+                sortKey = sortKey.Replace("May", "05")
+                sortKey = sortKey.Replace("Jun", "06")
+                sortKey = sortKey.Replace("Jul", "07")
+                sortKey = sortKey.Replace("Aug", "08")
+                sortKey = sortKey.Replace("Sep", "09")
+                sortKey = sortKey.Replace("Oct", "10")
+                sortKey = sortKey.Replace("Nov", "11")
+                sortKey = sortKey.Replace("Dec", "12")
                 ' The 20-character window "02 Jan 2006 15:04:05" becomes "02012006150405" after
                 ' the replacements above, and this reorders it to "2006012002150405": year, month,
                 ' the century digits again, day, then time. The repeated century comes after the
                 ' full year, so keys still sort by time and fit in a Long.
-                timeZone = timeZone.Substring(4, 4) & timeZone.Substring(2, 4) & timeZone.Substring(0, 2) & timeZone.Substring(8)
-                System.Console.WriteLine(timeZone)
+                sortKey = sortKey.Substring(4, 4) & sortKey.Substring(2, 4) & sortKey.Substring(0, 2) & sortKey.Substring(8)
+                System.Console.WriteLine(sortKey)
                 ' Row 0 keeps the collection index as text, row 1 holds the sort key and row 2 the
                 ' display line.
                 serializedDate(0, t) = t
-                serializedDate(1, t) = timeZone
+                serializedDate(1, t) = sortKey
                 serializedDate(2, t) = ayDate1.Item(t)
             Next
 

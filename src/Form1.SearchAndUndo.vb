@@ -401,26 +401,26 @@ Partial Public Class Form1
 
     Private Sub Undo()
         ' Entry 0 is the oldest state, so there is nothing below it to undo.
-        If TextPossition = 0 Then
+        If TextPosition = 0 Then
         Else
             ' The flag tells TextBox1_TextChanged that this change comes from undo or redo, so it
             ' is not recorded as a new entry. The handler clears the flag again.
             TextchangeFlag = True
-            TextPossition = TextPossition - 1
-            TextBox1.Text = UndoTable(TextPossition).uText
-            TextBox1.SelectionStart = UndoTable(TextPossition).uSelstart
-            TextBox1.SelectionLength = UndoTable(TextPossition).uSellength
+            TextPosition = TextPosition - 1
+            TextBox1.Text = UndoTable(TextPosition).uText
+            TextBox1.SelectionStart = UndoTable(TextPosition).uSelstart
+            TextBox1.SelectionLength = UndoTable(TextPosition).uSellength
             TextBox1.ScrollToCaret()
         End If
     End Sub
 
     Private Sub Redo()
-        If TextPossition < UndoPossition Then
+        If TextPosition < UndoPosition Then
             TextchangeFlag = True
-            TextPossition = TextPossition + 1
-            TextBox1.Text = UndoTable(TextPossition).uText
-            TextBox1.SelectionStart = UndoTable(TextPossition).uSelstart
-            TextBox1.SelectionLength = UndoTable(TextPossition).uSellength
+            TextPosition = TextPosition + 1
+            TextBox1.Text = UndoTable(TextPosition).uText
+            TextBox1.SelectionStart = UndoTable(TextPosition).uSelstart
+            TextBox1.SelectionLength = UndoTable(TextPosition).uSellength
             TextBox1.ScrollToCaret()
         End If
     End Sub
@@ -430,12 +430,12 @@ Partial Public Class Form1
             ' A new edit after an undo drops the redo entries. Example: with entries 0..5 and two
             ' undos (position 3), an edit stores entry 4, shrinks the table to 0..4, and Redo then
             ' stops at 4.
-            TextPossition = TextPossition + 1
-            ReDim Preserve UndoTable(TextPossition)
-            UndoPossition = TextPossition
-            UndoTable(TextPossition).uSellength = TextBox1.SelectionLength
-            UndoTable(TextPossition).uSelstart = TextBox1.SelectionStart
-            UndoTable(TextPossition).uText = TextBox1.Text
+            TextPosition = TextPosition + 1
+            ReDim Preserve UndoTable(TextPosition)
+            UndoPosition = TextPosition
+            UndoTable(TextPosition).uSellength = TextBox1.SelectionLength
+            UndoTable(TextPosition).uSelstart = TextBox1.SelectionStart
+            UndoTable(TextPosition).uText = TextBox1.Text
         Else
             TextchangeFlag = False
         End If
@@ -444,8 +444,8 @@ Partial Public Class Form1
     Private Sub ReUndoReset()
         '上書き、削除、RRU挿入、UU挿入、後ReUndo可能状態からのReUndo時に再確定
         ReDim Preserve UndoTable(0)
-        TextPossition = 0
-        UndoPossition = 0
+        TextPosition = 0
+        UndoPosition = 0
     End Sub
 
 

@@ -150,8 +150,8 @@ Partial Public Class Form1
         Try
             ' If the file is missing or unreadable, the default marker stays. Otherwise the whole
             ' file, including any trailing line break, becomes the marker.
-            Using rader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\SHIKAKU.txt", Encoding.GetEncoding("Shift_JIS"))
-                SHIKAKU = rader.ReadToEnd()
+            Using reader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\SHIKAKU.txt", Encoding.GetEncoding("Shift_JIS"))
+                SHIKAKU = reader.ReadToEnd()
             End Using
         Catch ex As Exception
         End Try
@@ -163,19 +163,19 @@ Partial Public Class Form1
         If ToolStripLabel1.Text = "Shift_JIS" Then
             ' This read is not inside a Try, so a missing rss.txt throws out of the constructor,
             ' unlike SHIKAKU.txt.
-            Using rader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\rss.txt", Encoding.GetEncoding("Shift_JIS"))
-                iPHP = rader.ReadLine()
+            Using reader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\rss.txt", Encoding.GetEncoding("Shift_JIS"))
+                iPHP = reader.ReadLine()
                 Do Until iPHP Is Nothing
                     rssNews.Add(iPHP)
-                    iPHP = rader.ReadLine()
+                    iPHP = reader.ReadLine()
                 Loop
             End Using
         Else
-            Using rader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\rss.txt", Encoding.GetEncoding("Shift_JIS"))
-                iPHP = rader.ReadLine()
+            Using reader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\rss.txt", Encoding.GetEncoding("Shift_JIS"))
+                iPHP = reader.ReadLine()
                 Do Until iPHP Is Nothing
                     rssNews.Add(iPHP)
-                    iPHP = rader.ReadLine()
+                    iPHP = reader.ReadLine()
                 Loop
             End Using
         End If
@@ -185,19 +185,19 @@ Partial Public Class Form1
         If ToolStripLabel1.Text = "Shift_JIS" Then
             ' Same rule as rss.txt: history.txt must exist. Each line is one path, blank lines
             ' included.
-            Using rader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\history.txt", Encoding.GetEncoding("Shift_JIS"))
-                iPFOH = rader.ReadLine()
+            Using reader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\history.txt", Encoding.GetEncoding("Shift_JIS"))
+                iPFOH = reader.ReadLine()
                 Do Until iPFOH Is Nothing
                     fileOpenHistory.Add(iPFOH)
-                    iPFOH = rader.ReadLine()
+                    iPFOH = reader.ReadLine()
                 Loop
             End Using
         Else
-            Using rader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\history.txt", Encoding.GetEncoding("Shift_JIS"))
-                iPFOH = rader.ReadLine()
+            Using reader As StreamReader = New StreamReader(My.Application.Info.DirectoryPath & "\data\history.txt", Encoding.GetEncoding("Shift_JIS"))
+                iPFOH = reader.ReadLine()
                 Do Until iPFOH Is Nothing
                     fileOpenHistory.Add(iPFOH)
-                    iPFOH = rader.ReadLine()
+                    iPFOH = reader.ReadLine()
                 Loop
             End Using
         End If

@@ -42,8 +42,8 @@ Partial Public Class Form1
     ''' This is a Long used as a position in UndoTable. Array bounds are Integer, so it must stay
     ''' below Integer.MaxValue.
     ''' </summary>
-    Private UndoPossition As Long
-    Private TextPossition As Long
+    Private UndoPosition As Long
+    Private TextPosition As Long
     Public TextchangeFlag As Boolean
     ''' <summary>
     ''' This is EM_GETFIRSTVISIBLELINE (0xCE). It is declared Short while the others are Int32, and

@@ -275,13 +275,13 @@ Public Class Form7
 
         ' Peek stops at the end of the text, so a trailing line break adds no extra empty line,
         ' while empty lines inside the text are kept.
-        Dim inStr As New StringReader(kensa)     '空行も含めてオープン。
-        Do While inStr.Peek() > -1
-            okikae.Add(inStr.ReadLine())
+        Dim reader As New StringReader(kensa)     '空行も含めてオープン。
+        Do While reader.Peek() > -1
+            okikae.Add(reader.ReadLine())
             nangyou += 1
         Loop
 
-        inStr.Close()
+        reader.Close()
 
         chikan(chikanMode)  '置換処理コール
     End Sub

@@ -384,22 +384,22 @@ Partial Public Class Form1
 
 
             ''  ↓　タイトルバーにファイル開いているか表示させる
-            Dim togoeHozonN As String = "(" & hozonNichiji & " 保存)"
+            Dim hozonHyouji As String = "(" & hozonNichiji & " 保存)"
             ' hozonNichiji keeps DateTime's default value until the first save, and this test
             ' hides the save time while it does. It compares text, so it depends on the current
             ' date format.
             If hozonNichiji.ToString = "0001/01/01 0:00:00" Then
-                togoeHozonN = ""
+                hozonHyouji = ""
             End If
 
             ' henkoCheck holds the text as last loaded or saved, and any difference puts the
             ' modified mark in the title. Every path that loads, saves or clears the text must set
             ' it again.
             If henkoCheck <> TextBox1.Text Then
-                Me.Text = "【*更新】" & togoeHozonN & openedfilepath
+                Me.Text = "【*更新】" & hozonHyouji & openedfilepath
             Else
                 If openedfilepath <> "" Then
-                    Me.Text = togoeHozonN & openedfilepath
+                    Me.Text = hozonHyouji & openedfilepath
                 End If
             End If
         Else
@@ -424,58 +424,58 @@ Partial Public Class Form1
         ToolStripLabel3.Text = "X:" & pnt.x.ToString & " Y:" & pnt.y.ToString
 
         ' カーソル(キャレット)の下に線、色を付ける
-        Dim moji2 As Integer = 13
+        Dim shitasenHosei As Integer = 13
         ' These are pixel offsets from the caret's top to the underline, one per textsize, with 13
         ' for size 0. Change them together with texthairetsu.
         Select Case textsize
             Case Is = 1
-                moji2 = 14
+                shitasenHosei = 14
             Case Is = 2
-                moji2 = 15
+                shitasenHosei = 15
             Case Is = 3
-                moji2 = 17
+                shitasenHosei = 17
             Case Is = 4
-                moji2 = 18
+                shitasenHosei = 18
             Case Is = 5
-                moji2 = 21
+                shitasenHosei = 21
 
             Case Is = 6
-                moji2 = 23
+                shitasenHosei = 23
 
             Case Is = 7
-                moji2 = 25
+                shitasenHosei = 25
 
             Case Is = 8
-                moji2 = 29
+                shitasenHosei = 29
 
             Case Is = 9
-                moji2 = 31
+                shitasenHosei = 31
 
             Case Is = 10
-                moji2 = 35
+                shitasenHosei = 35
 
             Case Is = 11
-                moji2 = 37
+                shitasenHosei = 37
 
             Case Is = 12
-                moji2 = 39
+                shitasenHosei = 39
 
             Case Is = 13
-                moji2 = 50
+                shitasenHosei = 50
 
             Case Is = 14
-                moji2 = 66
+                shitasenHosei = 66
 
             Case Is = 15
-                moji2 = 99
+                shitasenHosei = 99
 
         End Select
         ''一番上にきたときは表示文字が大きくなるのでその対応
         If pnt.y = 0 Then
-            moji2 += 1
+            shitasenHosei += 1
         End If
         If ToolStripLabel6.Text = "Meiryo UI" Then
-            moji2 += 3
+            shitasenHosei += 3
         End If
 
         ''縦
@@ -483,7 +483,7 @@ Partial Public Class Form1
             ' Runs only for a caret Y of zero or more; otherwise the underline keeps its previous
             ' position.
             shitasen.Left = 1
-            shitasen.Top = pnt.y + moji2
+            shitasen.Top = pnt.y + shitasenHosei
             shitasen.Width = TextBox1.Width - 5
         End If
         ''横
@@ -753,11 +753,11 @@ Partial Public Class Form1
 
                 TextBox1.SelectionLength = 0
                 Dim mokuhyoshitaichi As Integer = TextBox1.SelectionStart     ''キャレットの位置を調べる
-                Dim katsono1 As String = TextBox1.Text.Substring(mokuhyoshitaichi)
+                Dim atoMoji As String = TextBox1.Text.Substring(mokuhyoshitaichi)
                 Dim nextline As String = ""
                 ' nextline is a String, so the Integer index is converted to text and the "0" and
                 ' "-1" tests below compare that text.
-                nextline = katsono1.IndexOf(vbCrLf, StringComparison.OrdinalIgnoreCase)
+                nextline = atoMoji.IndexOf(vbCrLf, StringComparison.OrdinalIgnoreCase)
                 ' Index 0 means the caret sits just before a CRLF, so the search restarts two
                 ' characters on, past that line break. With "ab"+CRLF+"cd"+CRLF+"ef" and the caret
                 ' at 2, the search starts at 4, finds CRLF at offset 2, and the caret lands at 6,
@@ -775,8 +775,8 @@ Partial Public Class Form1
                     ' Keeps Substring from throwing when that CRLF was the last two characters of
                     ' the text.
                     If mokuhyoshitaichi <= TextBox1.Text.Length Then
-                        Dim katsono601 As String = TextBox1.Text.Substring(mokuhyoshitaichi)
-                        nextline = katsono601.IndexOf(vbCrLf, StringComparison.OrdinalIgnoreCase)
+                        Dim atoMoji2 As String = TextBox1.Text.Substring(mokuhyoshitaichi)
+                        nextline = atoMoji2.IndexOf(vbCrLf, StringComparison.OrdinalIgnoreCase)
                         If nextline = "-1" Then
                             SendKeys.SendWait("{END}")
                         Else
@@ -793,11 +793,11 @@ Partial Public Class Form1
 
                 TextBox1.SelectionLength = 0
                 Dim mokuhyoueichi As Integer = TextBox1.SelectionStart     ''キャレットの位置を調べる
-                Dim katsono As String = TextBox1.Text.Substring(0, mokuhyoueichi)
+                Dim maeMoji As String = TextBox1.Text.Substring(0, mokuhyoueichi)
                 Dim nextliner As String = ""
                 ' The caret goes to the CR of the nearest CRLF before it, which is the end of the
                 ' previous line. With no CRLF before the caret, it stays where it is.
-                nextliner = katsono.LastIndexOf(vbCrLf, StringComparison.OrdinalIgnoreCase)
+                nextliner = maeMoji.LastIndexOf(vbCrLf, StringComparison.OrdinalIgnoreCase)
                 If nextliner = "-1" Then
                     Exit Sub
                 End If
@@ -811,9 +811,9 @@ Partial Public Class Form1
 
                 TextBox1.SelectionLength = 0
                 Dim mokuhyohidarichi As Integer = TextBox1.SelectionStart     ''キャレットの位置を調べる
-                Dim katsono2 As String = TextBox1.Text.Substring(0, mokuhyohidarichi)
+                Dim maeMoji2 As String = TextBox1.Text.Substring(0, mokuhyohidarichi)
                 Dim nextliner2 As String = ""
-                nextliner2 = katsono2.LastIndexOf(vbCrLf, StringComparison.OrdinalIgnoreCase)
+                nextliner2 = maeMoji2.LastIndexOf(vbCrLf, StringComparison.OrdinalIgnoreCase)
                 If nextliner2 = "-1" Then
                     nextliner2 = "0"
                 Else

@@ -75,7 +75,7 @@ Partial Public Class Form1
     End Sub
 
     Public Function ittiKensuu() As Integer
-        Dim goTenpo As String = TextBox1.Text  '検索対象
+        Dim kensakuTaisho As String = TextBox1.Text  '検索対象
         Dim kensaku As String = ToolStripTextBox1.Text  '検索文字列
         Dim ichi As String = ""  '検索文字の位置
         Dim i As Integer = 0
@@ -90,13 +90,13 @@ Partial Public Class Form1
             ' Every search routine compares against this exact literal, so the text set in
             ' ToolStripButton15_Click must stay identical to it.
             If ToolStripButton15.Text = "クリック：大文字と小文字を区別して、検索します" Then
-                ichi = goTenpo.IndexOf(kensaku, StringComparison.OrdinalIgnoreCase)
+                ichi = kensakuTaisho.IndexOf(kensaku, StringComparison.OrdinalIgnoreCase)
             Else
-                ichi = goTenpo.IndexOf(kensaku)
+                ichi = kensakuTaisho.IndexOf(kensaku)
             End If
 
             If ichi <> "-1" Then
-                goTenpo = goTenpo.Remove(0, Int32.Parse(ichi) + kensaku.Length)
+                kensakuTaisho = kensakuTaisho.Remove(0, Int32.Parse(ichi) + kensaku.Length)
                 i = i + 1
             End If
         End While

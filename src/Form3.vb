@@ -304,7 +304,7 @@ Public Class Form3
 
                     Form1.txtNiHozon("text\tp" & henkousuruTenpureNo.ToString, nikaimeText)
                     Form1.txtNiHozon("text\tp" & (DataGridView1.CurrentCell.RowIndex + 1).ToString, ikkaimeText)
-                    Dim zentaigawaraObj As String = DataGridView1(0, henkousuruTenpureNo - 1).Value
+                    Dim ikkaimeMei As String = DataGridView1(0, henkousuruTenpureNo - 1).Value
                     ' A default name "テンプレN" is renumbered to fit its new row, while a custom name
                     ' moves with the content. Example: swapping rows 2 and 5 turns a default
                     ' "テンプレ5" into "テンプレ2".
@@ -313,7 +313,7 @@ Public Class Form3
                     Else
                         DataGridView1(0, henkousuruTenpureNo - 1).Value = DataGridView1(0, DataGridView1.CurrentCell.RowIndex).Value
                     End If
-                    If zentaigawaraObj = "テンプレ" & ((henkousuruTenpureNo)) Then
+                    If ikkaimeMei = "テンプレ" & ((henkousuruTenpureNo)) Then
                         DataGridView1(0, DataGridView1.CurrentCell.RowIndex).Value = "テンプレ" & ((DataGridView1.CurrentCell.RowIndex) + 1).ToString
                     Else
                         DataGridView1(0, DataGridView1.CurrentCell.RowIndex).Value = henkousuruTenpureMei
@@ -518,7 +518,7 @@ Public Class Form3
     Sub GetPreviewText(ByVal kagen As Integer)
 
         Dim sen As String
-        Dim hougafile As String
+        Dim tpText As String
         Try
             sen = "text\tp" & ((DataGridView1.CurrentCell.RowIndex + 1 + kagen)).ToString & ".txt"
 
@@ -530,16 +530,16 @@ Public Class Form3
 
         If Form1.ToolStripLabel1.Text = "Shift_JIS" Then
             Dim sr7 As New System.IO.StreamReader(sen, System.Text.Encoding.GetEncoding("shift_jis"))
-            hougafile = sr7.ReadToEnd()
-            TextBox1.Text = hougafile
+            tpText = sr7.ReadToEnd()
+            TextBox1.Text = tpText
             sr7.Close()
         Else
             Dim sr7 As New System.IO.StreamReader(sen, System.Text.Encoding.GetEncoding("shift_jis"))
-            hougafile = sr7.ReadToEnd()
-            TextBox1.Text = hougafile
+            tpText = sr7.ReadToEnd()
+            TextBox1.Text = tpText
             sr7.Close()
         End If
-        SelectedTP_Length = hougafile.Length
+        SelectedTP_Length = tpText.Length
     End Sub
 
     Private Sub DataGridView1_DoubleClick(sender As Object, e As EventArgs) Handles DataGridView1.CellContentDoubleClick
@@ -592,7 +592,7 @@ Public Class Form3
     Private Sub DataGridView1_CurrentCellChanged(sender As Object, e As EventArgs) Handles DataGridView1.CurrentCellChanged
 
         Dim sen As String
-        Dim hougafile As String
+        Dim tpText As String
         ' CurrentCell is Nothing while the grid has no current cell, and the resulting exception
         ' ends the handler early.
         Try
@@ -606,13 +606,13 @@ Public Class Form3
 
         If Form1.ToolStripLabel1.Text = "Shift_JIS" Then
             Dim sr7 As New System.IO.StreamReader(sen, System.Text.Encoding.GetEncoding("shift_jis"))
-            hougafile = sr7.ReadToEnd()
-            TextBox1.Text = hougafile
+            tpText = sr7.ReadToEnd()
+            TextBox1.Text = tpText
             sr7.Close()
         Else
             Dim sr7 As New System.IO.StreamReader(sen, System.Text.Encoding.GetEncoding("shift_jis"))
-            hougafile = sr7.ReadToEnd()
-            TextBox1.Text = hougafile
+            tpText = sr7.ReadToEnd()
+            TextBox1.Text = tpText
             sr7.Close()
         End If
         ' This is the baseline for the "変更あり" mark in TextBox1_TextChanged.

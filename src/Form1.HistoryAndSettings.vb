@@ -181,7 +181,7 @@ Partial Public Class Form1
                     ' Rows whose first character is 【 and that contain 】 become green-on-black
                     ' group headings titled with the text between them. "【見出し】" gives 見出し. An
                     ' empty cell makes Remove(1) throw, and the row stays plain.
-                    If CStr(Form2.DataGridView1(0, i).Value.Remove(1)).Contains("【") AndAlso Form2.DataGridView1(0, i).Value.Contains("】") Then
+                    If Form2.DataGridView1(0, i).Value.Remove(1).Contains("【") AndAlso Form2.DataGridView1(0, i).Value.Contains("】") Then
                         Form2.DataGridView1.Rows(i).DefaultCellStyle.BackColor = Color.Black
                         Form2.DataGridView1.Rows(i).DefaultCellStyle.ForeColor = Color.FromArgb(0, 255, 0)
                         '】の箇所を取得
@@ -246,7 +246,7 @@ Partial Public Class Form1
                 End If
                 '行グループ化
                 Try
-                    If CStr(Form2.DataGridView2(0, i).Value.Remove(1)).Contains("【") AndAlso Form2.DataGridView2(0, i).Value.Contains("】") Then
+                    If Form2.DataGridView2(0, i).Value.Remove(1).Contains("【") AndAlso Form2.DataGridView2(0, i).Value.Contains("】") Then
                         Form2.DataGridView2.Rows(i).DefaultCellStyle.BackColor = Color.Black
                         Form2.DataGridView2.Rows(i).DefaultCellStyle.ForeColor = Color.FromArgb(0, 255, 0)
                         '】の箇所を取得

@@ -25,7 +25,7 @@ Partial Public Class Form1
     Public selectedCellNoPH As Integer = 0     '/PHの選択された行
     Public selectedCellNoTP As Integer = 0     '/TPの選択された行
     Dim iniFilePath As String = My.Application.Info.DirectoryPath & "\data\config1.ini"  '/初期化ファイル「config1.ini」のフルパスを示す変数iniFilePathを設定、初期化ファイルのフルパスを代入
-    Public modeFLG As New Integer
+    Public modeFLG As Integer
     Dim SHIKAKU As String = "■"        '/SHIKAKU.txtの中身が入る(しかくいやつ)
     Dim shikakuKensakuFLG As Integer = 0
     Dim saishomoji As String = ""
@@ -551,7 +551,7 @@ oie:
 #End Region
 
 #Region "iniファイル関連(読み,書き)"
-    '1.iniファイルを扱う関数の定義を追加する
+    'iniファイルを読む関数
     Public Function GetIni(ByVal ApName As String, ByVal KeyName As String, ByVal Defaults As String, ByVal Filename As String) As String
         Dim RetBuf As String
         RetBuf = Space(255)
@@ -562,7 +562,7 @@ oie:
         GetIni = Strings.Left(RetBuf, InStr(RetBuf, Chr(0)) - 1)
     End Function
 
-    'iniファイルに書き込むサブルーチンの定義を追加する
+    'iniファイルに書き込むサブルーチン
     Public Sub PutIni(ByVal ApName As String, ByVal KeyName As String, ByVal Param As String, ByVal Filename As String)
         WritePrivateProfileString(ApName, KeyName, Param, Filename)
     End Sub
